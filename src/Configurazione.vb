@@ -591,6 +591,7 @@ Public Class Configurazione
                          "`import_ftp` varchar(200) DEFAULT NULL," & _
                          "`export_ftp` varchar(200) DEFAULT NULL," & _
                          "`siglazie` varchar(3) DEFAULT NULL," & _
+                         "`disponibili` varchar(2) DEFAULT NULL," & _
                          "PRIMARY KEY (`idconfig`)" & _
                          ") ENGINE=InnoDB AUTO_INCREMENT=10 DEFAULT CHARSET=latin1;"
 

@@ -526,7 +526,7 @@ Partial Public Class Form1
 
 
             Label9.Text = .Rows(riga).Cells(2).Value
-            codiceallegato = .Rows(riga).Cells(10).Value
+            codiceallegato = .Rows(riga).Cells(7).Value
             Label7.Text = codiceallegato
             TextBox6.Text = codiceallegato
             Label1.Text = .Rows(riga).Cells(4).Value

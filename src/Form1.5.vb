@@ -133,7 +133,7 @@ Partial Public Class Form1
             ' Each column has its own Try so that one NULL or missing column does not block the
             ' others.
             Try
-                venanno = reader.GetString(5) + reader.GetString(6) - reader.GetString(7)
+                venanno = Val(reader.GetString(5)) + Val(reader.GetString(6)) - Val(reader.GetString(7))
             Catch
             End Try
 
