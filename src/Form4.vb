@@ -79,10 +79,10 @@ Public Class Form4
 
                 Label5.Text = "Connessione con Fpt in corso..."
                 Application.DoEvents()
-                ' Every row currently in DataGridView2 is sent, so the set follows the active
-                ' filter. With "Solo Non Inviati" unchecked, orders already flagged 'SI' are
-                ' uploaded again.
-                For i = 0 To k
+                ' Every order row currently in DataGridView2 is sent, so the set follows the
+                ' active filter. With "Solo Non Inviati" unchecked, orders already flagged 'SI'
+                ' are uploaded again. The grid's last row is its empty entry row, not an order.
+                For i = 0 To k - 1
                     ProgressBar1.Value = i
                     ' Cell 1 is filled by Button1_Click from column 1 of oc_testata and is used as
                     ' the rifdoc key for every query below.
