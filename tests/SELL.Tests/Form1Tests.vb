@@ -204,7 +204,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub RemememberedSelectionReloadsAndReselects()
+    Public Sub RememberedSelectionReloadsAndReselects()
         Catalogue()
         OnUi(Sub()
                  Dim f = OpenForm1()
@@ -286,6 +286,19 @@ Public Class Form1Tests
                  Assert.Equal(2, f.DataGridView2.Rows.Count)
                  Assert.Equal({"5", "20"}, {CStr(f.DataGridView2.Rows(0).Cells(4).Value), CStr(f.DataGridView2.Rows(0).Cells(6).Value)})
              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmWithAnEmptyCartIsRefused()
+        Catalogue()
+        OnUi(Sub()
+                 Dim f = OpenForm1()
+                 Answer(DialogResult.Yes)
+                 Click(f.Button12)
+                 Assert.Equal("ATTENZIONE CARRELLO VUOTO", Messages.Last())
+                 Assert.True(f.Visible)
+             End Sub)
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM oc_testata")))
     End Sub
 
     <Fact>
