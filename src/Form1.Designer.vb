@@ -312,7 +312,7 @@ Partial Class Form1
         Me.Panel3.Controls.Add(Me.StatusStrip2)
         Me.Panel3.Location = New System.Drawing.Point(100, 10)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(900, 715)
+        Me.Panel3.Size = New System.Drawing.Size(900, 700)
         Me.Panel3.TabIndex = 13
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel3.Visible = False
@@ -484,7 +484,7 @@ Partial Class Form1
         'StatusStrip2
         '
         Me.StatusStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel3, Me.ts_PosCarrello, Me.ToolStripStatusLabel4, Me.tbExpo})
-        Me.StatusStrip2.Location = New System.Drawing.Point(0, 691)
+        Me.StatusStrip2.Location = New System.Drawing.Point(0, 676)
         Me.StatusStrip2.Name = "StatusStrip2"
         Me.StatusStrip2.Size = New System.Drawing.Size(898, 22)
         Me.StatusStrip2.TabIndex = 33
@@ -996,13 +996,13 @@ Partial Class Form1
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.codart, Me.Descr, Me.Ean, Me.um, Me.GrpMerc, Me.A_iva, Me.confez, Me.listino, Me.costoultimo, Me.costostandard, Me.esis, Me.disponibilita})
         Me.DataGridView1.Location = New System.Drawing.Point(5, 290)
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Size = New System.Drawing.Size(1005, 330)
+        Me.DataGridView1.Size = New System.Drawing.Size(1005, 300)
         Me.DataGridView1.TabIndex = 90
         Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(5, 625)
+        Me.Button11.Location = New System.Drawing.Point(5, 595)
         Me.Button11.Name = "Button11"
         Me.Button11.Size = New System.Drawing.Size(122, 42)
         Me.Button11.TabIndex = 91
@@ -1011,7 +1011,7 @@ Partial Class Form1
         '
         'Button25
         '
-        Me.Button25.Location = New System.Drawing.Point(131, 625)
+        Me.Button25.Location = New System.Drawing.Point(131, 595)
         Me.Button25.Name = "Button25"
         Me.Button25.Size = New System.Drawing.Size(122, 42)
         Me.Button25.TabIndex = 92
@@ -1020,7 +1020,7 @@ Partial Class Form1
         '
         'Button5
         '
-        Me.Button5.Location = New System.Drawing.Point(257, 625)
+        Me.Button5.Location = New System.Drawing.Point(257, 595)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(122, 42)
         Me.Button5.TabIndex = 93
@@ -1029,7 +1029,7 @@ Partial Class Form1
         '
         'Button4
         '
-        Me.Button4.Location = New System.Drawing.Point(383, 625)
+        Me.Button4.Location = New System.Drawing.Point(383, 595)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(122, 42)
         Me.Button4.TabIndex = 94
@@ -1038,7 +1038,7 @@ Partial Class Form1
         '
         'Button17
         '
-        Me.Button17.Location = New System.Drawing.Point(509, 625)
+        Me.Button17.Location = New System.Drawing.Point(509, 595)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(122, 42)
         Me.Button17.TabIndex = 95
@@ -1047,7 +1047,7 @@ Partial Class Form1
         '
         'Button16
         '
-        Me.Button16.Location = New System.Drawing.Point(635, 625)
+        Me.Button16.Location = New System.Drawing.Point(635, 595)
         Me.Button16.Name = "Button16"
         Me.Button16.Size = New System.Drawing.Size(122, 42)
         Me.Button16.TabIndex = 96
@@ -1056,7 +1056,7 @@ Partial Class Form1
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(761, 625)
+        Me.Button19.Location = New System.Drawing.Point(761, 595)
         Me.Button19.Name = "Button19"
         Me.Button19.Size = New System.Drawing.Size(122, 42)
         Me.Button19.TabIndex = 97
@@ -1065,7 +1065,7 @@ Partial Class Form1
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(887, 625)
+        Me.Button1.Location = New System.Drawing.Point(887, 595)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(122, 42)
         Me.Button1.TabIndex = 98
@@ -1074,7 +1074,7 @@ Partial Class Form1
         '
         'Button7
         '
-        Me.Button7.Location = New System.Drawing.Point(5, 670)
+        Me.Button7.Location = New System.Drawing.Point(5, 640)
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(122, 42)
         Me.Button7.TabIndex = 99
@@ -1083,7 +1083,7 @@ Partial Class Form1
         '
         'Button24
         '
-        Me.Button24.Location = New System.Drawing.Point(131, 670)
+        Me.Button24.Location = New System.Drawing.Point(131, 640)
         Me.Button24.Name = "Button24"
         Me.Button24.Size = New System.Drawing.Size(122, 42)
         Me.Button24.TabIndex = 100
@@ -1092,7 +1092,7 @@ Partial Class Form1
         '
         'Button21
         '
-        Me.Button21.Location = New System.Drawing.Point(257, 670)
+        Me.Button21.Location = New System.Drawing.Point(257, 640)
         Me.Button21.Name = "Button21"
         Me.Button21.Size = New System.Drawing.Size(122, 42)
         Me.Button21.TabIndex = 101
@@ -1101,7 +1101,7 @@ Partial Class Form1
         '
         'Button18
         '
-        Me.Button18.Location = New System.Drawing.Point(383, 670)
+        Me.Button18.Location = New System.Drawing.Point(383, 640)
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(122, 42)
         Me.Button18.TabIndex = 102
@@ -1110,7 +1110,7 @@ Partial Class Form1
         '
         'Button61
         '
-        Me.Button61.Location = New System.Drawing.Point(509, 670)
+        Me.Button61.Location = New System.Drawing.Point(509, 640)
         Me.Button61.Name = "Button61"
         Me.Button61.Size = New System.Drawing.Size(122, 42)
         Me.Button61.TabIndex = 103
@@ -1119,7 +1119,7 @@ Partial Class Form1
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(635, 670)
+        Me.Button10.Location = New System.Drawing.Point(635, 640)
         Me.Button10.Name = "Button10"
         Me.Button10.Size = New System.Drawing.Size(122, 42)
         Me.Button10.TabIndex = 104
@@ -1128,7 +1128,7 @@ Partial Class Form1
         '
         'Button27
         '
-        Me.Button27.Location = New System.Drawing.Point(761, 670)
+        Me.Button27.Location = New System.Drawing.Point(761, 640)
         Me.Button27.Name = "Button27"
         Me.Button27.Size = New System.Drawing.Size(122, 42)
         Me.Button27.TabIndex = 105
@@ -1137,7 +1137,7 @@ Partial Class Form1
         '
         'Button8
         '
-        Me.Button8.Location = New System.Drawing.Point(887, 670)
+        Me.Button8.Location = New System.Drawing.Point(887, 640)
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(122, 42)
         Me.Button8.TabIndex = 106
@@ -1146,7 +1146,7 @@ Partial Class Form1
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(5, 718)
+        Me.TextBox4.Location = New System.Drawing.Point(5, 688)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(120, 20)
         Me.TextBox4.TabIndex = 107
@@ -1154,7 +1154,7 @@ Partial Class Form1
         '
         'Button15
         '
-        Me.Button15.Location = New System.Drawing.Point(130, 716)
+        Me.Button15.Location = New System.Drawing.Point(130, 686)
         Me.Button15.Name = "Button15"
         Me.Button15.Size = New System.Drawing.Size(122, 24)
         Me.Button15.TabIndex = 108
@@ -1163,7 +1163,7 @@ Partial Class Form1
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(260, 718)
+        Me.TextBox7.Location = New System.Drawing.Point(260, 688)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.Size = New System.Drawing.Size(745, 20)
         Me.TextBox7.TabIndex = 109
@@ -1209,7 +1209,7 @@ Partial Class Form1
         '
         'StatusStrip1
         '
-        Me.StatusStrip1.Location = New System.Drawing.Point(0, 742)
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 712)
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Size = New System.Drawing.Size(1016, 22)
         Me.StatusStrip1.TabIndex = 114
@@ -1356,9 +1356,7 @@ Partial Class Form1
         '
         'Form1
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1016, 764)
+        Me.ClientSize = New System.Drawing.Size(1016, 734)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel15)
