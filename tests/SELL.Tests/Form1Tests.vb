@@ -116,10 +116,10 @@ Public Class Form1Tests
         Catalogue()
         OnUi(Sub()
                  Dim f = OpenForm1()
-                 Search(f, "olio")
+                 Search(f, "sale")
                  f.TextBox1.Text = "2"
                  f.TextBox2.Text = "10+5"
-                 Assert.Equal({"€ 6.41", "€ 7.82"}, {f.Label8.Text, f.Label51.Text})
+                 Assert.Equal({"€ 85.5", "€ 104.31"}, {f.Label8.Text, f.Label51.Text})
                  f.TextBox6.Text = "8"
                  Assert.Equal("€ 9.76", f.Label45.Text)
              End Sub)
@@ -221,14 +221,12 @@ Public Class Form1Tests
     ' Rules
 
     <Fact>
-    Public Sub DiscountChainsCompoundCommaCountsAndVatTakesTheUnroundedPrice()
+    Public Sub DiscountCommaCountsAndVatTakesTheUnroundedPrice()
         Catalogue()
         OnUi(Sub()
                  Dim f = OpenForm1()
                  Search(f, "sale")
                  f.TextBox1.Text = "1"
-                 f.TextBox2.Text = "10+5"
-                 Assert.Equal({"€ 85.5", "€ 104.31"}, {f.Label8.Text, f.Label51.Text})
                  f.TextBox2.Text = "10,5"
                  Assert.Equal("€ 89.5", f.Label8.Text)
                  f.TextBox2.Text = ""
