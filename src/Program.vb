@@ -17,7 +17,7 @@ Module Program
             Case "sync"
                 Application.Run(sync)
             Case "Configurazione"
-                Application.Run(Configurazione)
+                Configurazione.ShowDialog()
             Case Else
                 Form1.Label34.Text = cliente
                 Application.Run(Form1)

@@ -32,13 +32,20 @@ Public Class ConfigurazioneTests
              End Sub)
     End Sub
 
+    ''' <summary>Started on its own, as Sub Main does: Salva shows its message, then the program ends.</summary>
     <Fact>
     Public Sub SaveReplacesTheSettingsRow()
         Try
             OnUi(Sub()
-                     Dim f = Show(Forms.Configurazione)
-                     f.TextBox8.Text = "ordini@example.it"
-                     Click(f.Button12)
+                     Dim salva As New Timer With {.Interval = 100}
+                     AddHandler salva.Tick, Sub()
+                                                If Not Forms.Configurazione.Visible Then Return
+                                                salva.Stop()
+                                                Forms.Configurazione.TextBox8.Text = "ordini@example.it"
+                                                Click(Forms.Configurazione.Button12)
+                                            End Sub
+                     salva.Start()
+                     Global.SELL.Program.Main({"Configurazione"})
                      Assert.Equal({"Parametri Correttamente Modificati"}, Messages)
                  End Sub)
             Assert.Equal("1 ordini@example.it 127.0.0.1:2121 IMP NO", Sql("SELECT CONCAT_WS(' ',COUNT(*),MAX(mittente_mail),MAX(server_ftp),MAX(siglazie),MAX(disponibili)) FROM config"))

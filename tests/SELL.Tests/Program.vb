@@ -44,8 +44,9 @@ Public Module Prog
                 End Try
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
         t.Start()
-        t.Join()
+        Assert.True(t.Join(TimeSpan.FromMinutes(2)), "the screen did not end")
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
