@@ -1,22 +1,24 @@
 # Setup for SELL on a Debian machine, run as root; safe to run twice. Source it
 # (". stubs/setup.sh") so that DISPLAY and SELL_RUN reach what follows.
 # Installs Mono, Xvfb, MariaDB (stand-in for MySQL) with its ODBC driver under the name the code
-# asks for, an FTP server (pyftpdlib) and an on-screen keyboard (xvkbd); starts them; prepares the
-# working folder run/ that the program reads by relative path.
+# asks for, an FTP server (pyftpdlib), a mail server (aiosmtpd), SQLite with its ODBC driver (for
+# the Access file) and an on-screen keyboard (xvkbd); starts them; prepares the working folder
+# run/ that the program reads by relative path.
 SELL_ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
-export SELL_RUN="$SELL_ROOT/run" SELL_FTP=/srv/sell-ftp
+export SELL_RUN="$SELL_ROOT/run" SELL_FTP=/srv/sell-ftp SELL_MAIL=/srv/sell-mail
 export DEBIAN_FRONTEND=noninteractive
 if ! command -v mono >/dev/null || ! command -v xvkbd >/dev/null || ! [ -x /usr/sbin/mariadbd ] ||
-   ! dpkg -s odbc-mariadb python3-pyftpdlib >/dev/null 2>&1; then
+   ! command -v sqlite3 >/dev/null ||
+   ! dpkg -s odbc-mariadb python3-pyftpdlib libsqliteodbc python3-aiosmtpd >/dev/null 2>&1; then
   apt-get update -q
   apt-get install -y -q mono-complete xvfb mariadb-server mariadb-client odbc-mariadb unixodbc \
-    python3-pyftpdlib xvkbd >/dev/null
+    python3-pyftpdlib xvkbd libsqliteodbc sqlite3 python3-aiosmtpd >/dev/null
 fi
 
 # Display
 if [ -z "${DISPLAY:-}" ]; then
   n=99; while [ -e /tmp/.X11-unix/X$n ] || [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
-  Xvfb :$n -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  Xvfb :$n -screen 0 1920x1200x24 >/dev/null 2>&1 &
   export DISPLAY=:$n
   for i in $(seq 50); do [ -e /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
 fi
@@ -49,7 +51,17 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/2121) 2>/dev/null; then
   for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/2121) 2>/dev/null && break; sleep 0.1; done
 fi
 
+# Mail host: each message it takes is kept in the Maildir $SELL_MAIL
+mkdir -p "$SELL_MAIL/new" "$SELL_MAIL/cur" "$SELL_MAIL/tmp"
+if ! (exec 3<>/dev/tcp/127.0.0.1/25) 2>/dev/null; then
+  (/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox "$SELL_MAIL" >/dev/null 2>&1 &)
+  for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/25) 2>/dev/null && break; sleep 0.1; done
+fi
+
 # Working folder
 mkdir -p "$SELL_RUN/foto" "$SELL_RUN/import" "$SELL_RUN/backup" "$SELL_RUN/utility/tastiera"
 cp "$SELL_ROOT"/stubs/backup/* "$SELL_ROOT/src/archivi.sql" "$SELL_RUN/backup/"
 cp "$SELL_ROOT/stubs/utility/tastiera/tastiera.exe" "$SELL_RUN/utility/tastiera/"
+# The Access file C:\telreTo\db.mdb and its export folder, where Mono maps them: under run/
+mkdir -p "$SELL_RUN/C:/telreTo/export"
+if ! [ -e "$SELL_RUN/C:/telreTo/db.mdb" ]; then sqlite3 "$SELL_RUN/C:/telreTo/db.mdb" < "$SELL_ROOT/stubs/db.mdb.sql"; fi

@@ -1,4 +1,4 @@
-''' <summary>The order history: jobs 14 to 19 of JOBS.md.</summary>
+''' <summary>The order history: jobs 14 to 20 of JOBS.md.</summary>
 Public Class Form4Tests
 
     Private Const R1 As String = "C00112/15/2026 10:00:00"
@@ -20,6 +20,13 @@ Public Class Form4Tests
 
     Private Shared Function Listed(f As Global.SELL.Form4) As String()
         Return f.DataGridView2.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value & " " & r.Cells(3).Value & " " & r.Cells(6).Value)).ToArray()
+    End Function
+
+    Private Shared Function Emptied(folder As String) As String
+        For Each old In IO.Directory.GetFiles(folder)
+            IO.File.Delete(old)
+        Next
+        Return folder
     End Function
 
     <Fact>
@@ -91,10 +98,7 @@ Public Class Form4Tests
     <Fact>
     Public Sub SendUploadsOneCsvPerOrderAndMarksItSent()
         Orders()
-        Dim export = IO.Path.Combine(FtpRoot, "export")
-        For Each old In IO.Directory.GetFiles(export)
-            IO.File.Delete(old)
-        Next
+        Dim export = Emptied(IO.Path.Combine(FtpRoot, "export"))
         OnUi(Sub()
                  Dim f = OpenAll()
                  Answer(DialogResult.Yes)
@@ -107,5 +111,48 @@ Public Class Form4Tests
         Assert.StartsWith("2;" & R1 & ";C001;A001;Pasta;2;1.20;10;", lines(1))
         Assert.StartsWith("2;" & R1 & ";C001;A002;Olio;1;7.50;;", lines(2))
         Assert.Equal("SI", Sql("SELECT export FROM oc_testata WHERE rifdoc=?", R1))
+    End Sub
+
+    <Fact>
+    Public Sub EMailSendsTheExportedOrdersToTheRecipientOfTheAccessFile()
+        Orders()
+        Dim csv = "1;" & R1 & ";C001;"
+        IO.File.WriteAllText(IO.Path.Combine(Run, "C:/telreTo/export/ordini.csv"), csv)
+        Dim inbox = Emptied(IO.Path.Combine(MailRoot, "new"))
+        OnUi(Sub()
+                 Dim f = OpenAll()
+                 Click(f.Button2)
+                 Assert.Equal({"E-mail Inviata Correttamente a :ordini@example.it"}, Messages)
+             End Sub)
+        Dim mail = IO.File.ReadAllText(IO.Directory.GetFiles(inbox).Single())
+        Assert.Contains("To: ordini@example.it", mail)
+        Assert.Contains("filename=ordini.csv", mail)
+        Assert.Contains(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(csv)), mail)
+    End Sub
+
+    <Fact>
+    Public Sub FtpMag2AppendsTheStore2LinesAndFlagsTheOrderInTheAccessFile()
+        Orders()
+        ' "ftp mag 2" takes the order from the grid's cell 0, the id of oc_testata.
+        Dim id = CStr(Sql("SELECT id FROM oc_testata WHERE rifdoc=?", R1))
+        For Each t In {"oc_corpo", "CLIENTI", "oc_testata"}
+            Access("DELETE FROM " & t)
+        Next
+        Access("INSERT INTO CLIENTI (CODICE,RAGSOC,codice_magazzino) VALUES ('C001','Mario Rossi','M2-001')")
+        Access("INSERT INTO oc_corpo VALUES ('1','1.20',?,'A001','Pasta','2','6','C001','15/12/2026','2'),('2','7.50',?,'A002','Olio','1','12','C001','15/12/2026','1')", id, id)
+        Access("INSERT INTO oc_testata VALUES (?,'NO')", id)
+        Dim ord2 = IO.Path.Combine(FtpRoot, "ord2.csv")
+        IO.File.WriteAllText(ord2, "sent before" & vbCrLf)
+        OnUi(Sub()
+                 Dim f = OpenAll()
+                 Click(f.Button4)
+                 Assert.Equal({"FILE magazzino 2 inviato"}, Messages)
+             End Sub)
+        Dim lines = IO.File.ReadAllLines(ord2)
+        Assert.Equal(2, lines.Length)
+        Assert.Equal("sent before", lines(0))
+        Assert.StartsWith("M2-001;A001;2;C001;", lines(1))
+        Assert.EndsWith(";15/12/2026;;-;;", lines(1))
+        Assert.Equal("SI", Access("SELECT export FROM oc_testata WHERE rifdoc=?", id))
     End Sub
 End Class

@@ -11,6 +11,7 @@ Imports System.Threading
 Public Module Prog
     Public ReadOnly Run As String = Environment.GetEnvironmentVariable("SELL_RUN")
     Public ReadOnly FtpRoot As String = Environment.GetEnvironmentVariable("SELL_FTP")
+    Public ReadOnly MailRoot As String = Environment.GetEnvironmentVariable("SELL_MAIL")
     ''' <summary>The text of every message box shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly answers As New Queue(Of DialogResult)
@@ -88,7 +89,16 @@ Public Module Prog
 
     ''' <summary>Runs SQL on the test database; gives the first value of the first row, if any.</summary>
     Public Function Sql(query As String, ParamArray values() As Object) As Object
-        Using conn As New OdbcConnection("Driver={MySQL ODBC 3.51 Driver};Server=localhost;Database=IMP_RP;User=root;Password=root;Option=3;")
+        Return Scalar("Driver={MySQL ODBC 3.51 Driver};Server=localhost;Database=IMP_RP;User=root;Password=root;Option=3;", query, values)
+    End Function
+
+    ''' <summary>Runs SQL on the Access file's stand-in under run/; gives the first value of the first row, if any.</summary>
+    Public Function Access(query As String, ParamArray values() As Object) As Object
+        Return Scalar("Driver=SQLite3;Database=" & IO.Path.Combine(Run, "C:/telreTo/db.mdb"), query, values)
+    End Function
+
+    Private Function Scalar(connection As String, query As String, values() As Object) As Object
+        Using conn As New OdbcConnection(connection)
             conn.Open()
             Using cmd As New OdbcCommand(query, conn)
                 For Each v In values
