@@ -8,8 +8,7 @@ SELL_ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
 export SELL_RUN="$SELL_ROOT/run" SELL_FTP=/srv/sell-ftp SELL_MAIL=/srv/sell-mail
 export DEBIAN_FRONTEND=noninteractive
 if ! command -v mono >/dev/null || ! command -v xvkbd >/dev/null || ! [ -x /usr/sbin/mariadbd ] ||
-   ! command -v sqlite3 >/dev/null ||
-   ! dpkg -s odbc-mariadb python3-pyftpdlib libsqliteodbc python3-aiosmtpd >/dev/null 2>&1; then
+   ! dpkg -s odbc-mariadb python3-pyftpdlib libsqliteodbc sqlite3 python3-aiosmtpd >/dev/null 2>&1; then
   apt-get update -q
   apt-get install -y -q mono-complete xvfb mariadb-server mariadb-client odbc-mariadb unixodbc \
     python3-pyftpdlib xvkbd libsqliteodbc sqlite3 python3-aiosmtpd >/dev/null
@@ -44,18 +43,21 @@ if [ "$(mysql -N -e 'SELECT COUNT(*) FROM IMP_RP.config')" = 0 ]; then
   mysql IMP_RP -e "INSERT INTO config (1_anno_gestione,costi,totdoc_visible,tip_db,server_db,nome_db,porta_db,utente_db,pw_db,server_ftp,utente_ftp,pw_ftp,import_ftp,export_ftp,siglazie,disponibili) VALUES ('2025','SI','SI','Mysql','localhost','IMP_RP','3306','root','root','127.0.0.1:2121','sell','sell','import','export','IMP','NO')"
 fi
 
+# A server of this machine answers on port $1
+listening() { (exec 3<>/dev/tcp/127.0.0.1/$1) 2>/dev/null; }
+
 # FTP host
 mkdir -p "$SELL_FTP/import" "$SELL_FTP/export"
-if ! (exec 3<>/dev/tcp/127.0.0.1/2121) 2>/dev/null; then
+if ! listening 2121; then
   (/usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -w -d "$SELL_FTP" -u sell -P sell >/dev/null 2>&1 &)
-  for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/2121) 2>/dev/null && break; sleep 0.1; done
+  for i in $(seq 50); do listening 2121 && break; sleep 0.1; done
 fi
 
 # Mail host: each message it takes is kept in the Maildir $SELL_MAIL
 mkdir -p "$SELL_MAIL/new" "$SELL_MAIL/cur" "$SELL_MAIL/tmp"
-if ! (exec 3<>/dev/tcp/127.0.0.1/25) 2>/dev/null; then
+if ! listening 25; then
   (/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox "$SELL_MAIL" >/dev/null 2>&1 &)
-  for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/25) 2>/dev/null && break; sleep 0.1; done
+  for i in $(seq 50); do listening 25 && break; sleep 0.1; done
 fi
 
 # Working folder
