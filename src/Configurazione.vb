@@ -201,10 +201,8 @@ Public Class Configurazione
                 CAMPO = Pippo10
             ElseIf CAMPO = "21" Then
                 CAMPO = gest_azi1
-            Else
-
-                ConnessioneDB.Close()
             End If
+            ConnessioneDB.Close()
         Catch ex As Exception
 
         End Try
@@ -271,35 +269,37 @@ Public Class Configurazione
             ' comes from TextBox15.
             Dim valori() As Object = {gest_az1, costi, tot_doc_v, mitt_mail, smtpmail, ogg_mail, testo_mail, dest_mail, tipo_dbx, serv_dbx, porta_dbx, utente_dbx, pw_dbx, nome_dbx1, server_ftp, ut_ftp, pw_ftp, import_ftp, export_ftp, siglazie, sigla_az}
 
-            ' Runs before the insert so that only the new row remains. The two statements share no
-            ' transaction, so if the insert fails the table is left empty.
+            ' Runs before the insert so that only the new row remains. Both run in one
+            ' transaction, so if the insert fails the Close in the Catch rolls the delete back.
             Dim sSQL As String = "DELETE FROM CONFIG"
 
             Try
                 'apriamo la connessione
                 ConnessioneDB.Open()
+                Dim Transazione As OdbcTransaction = ConnessioneDB.BeginTransaction()
 
                 '-------------------------------------------------------
                 'Creiamo un comando associando connessione e query:
-                Dim ListaComandi As New OdbcCommand(sSQL, ConnessioneDB)
+                Dim ListaComandi As New OdbcCommand(sSQL, ConnessioneDB, Transazione)
 
                 'Creiamo un DataReader per leggere il risultato
                 Dim Risultato As OdbcDataReader = ListaComandi.ExecuteReader
 
-                ListaComandi = New OdbcCommand(sSQL2, ConnessioneDB)
+                ListaComandi = New OdbcCommand(sSQL2, ConnessioneDB, Transazione)
                 For Each valore As Object In valori
                     ListaComandi.Parameters.AddWithValue("?", valore)
                 Next
                 Risultato = ListaComandi.ExecuteReader
+                Transazione.Commit()
                 ConnessioneDB.Close()
             Catch ex As Exception
                 ConnessioneDB.Close()
                 MsgBox(ex.Message, vbOKOnly + vbDefaultButton1, Nothing)
+                Exit Sub
             End Try
 
 
-            ' Also reached after the inner Catch, which does not rethrow. The confirmation
-            ' therefore follows the error message too, and the form closes either way.
+            ' Reached only when the save worked; after an error the form stays open.
             Me.Close()
             MsgBox("Parametri Correttamente Modificati")
         Catch
@@ -528,6 +528,7 @@ Public Class Configurazione
                 Catch
                 End Try
             End While
+            ConnessioneDB.Close()
 
         Catch
             ' A failed connection or query shows this and leaves the form open. Fields not reached

@@ -23,18 +23,33 @@ Public Class ConfigurazioneTests
         f.TextBox2.Text = "root"
     End Sub
 
+    Private Shared Function Connected() As String
+        Return CStr(Sql("SELECT VARIABLE_VALUE FROM information_schema.GLOBAL_STATUS WHERE VARIABLE_NAME='THREADS_CONNECTED'"))
+    End Function
+
     <Fact>
     Public Sub OpenShowsTheStoredSettings()
         OnUi(Sub()
+                 GC.Collect()
+                 GC.WaitForPendingFinalizers()
+                 Dim before = Connected()
                  Dim f = Show(Forms.Configurazione)
                  Assert.Equal({"2025", "localhost", "IMP_RP", "127.0.0.1:2121", "export", "IMP", "NO"},
                               {f.ComboBox6.Text, f.TextBox1.Text, f.TextBox14.Text, f.TextBox5.Text, f.TextBox13.Text, f.TextBox15.Text, f.ComboBox4.Text})
+                 ' Reading a setting, as every screen does, leaves no connection open.
+                 Assert.Equal("2025 localhost", f.CONFIG("1") & " " & f.CONFIG("10"))
+                 Assert.Equal(before, Connected())
              End Sub)
     End Sub
 
-    ''' <summary>Started on its own, as Sub Main does: Salva shows its message, then the program ends.</summary>
+    ''' <summary>
+    ''' Started on its own, as Sub Main does: a save that fails (a company code longer than its
+    ''' column) shows its error and keeps the stored row and the screen; Salva then shows its
+    ''' message and the program ends.
+    ''' </summary>
     <Fact>
     Public Sub SaveReplacesTheSettingsRow()
+        Dim kept As Object = Nothing
         Try
             OnUi(Sub()
                      Dim salva As New Timer With {.Interval = 100}
@@ -42,12 +57,19 @@ Public Class ConfigurazioneTests
                                                 If Not Forms.Configurazione.Visible Then Return
                                                 salva.Stop()
                                                 Forms.Configurazione.TextBox8.Text = "ordini@example.it"
+                                                Forms.Configurazione.TextBox15.Text = "IMPX"
+                                                Click(Forms.Configurazione.Button12)
+                                                kept = Sql("SELECT CONCAT_WS(' ',COUNT(*),MAX(siglazie)) FROM config")
+                                                Forms.Configurazione.TextBox15.Text = "IMP"
                                                 Click(Forms.Configurazione.Button12)
                                             End Sub
                      salva.Start()
                      Global.SELL.Program.Main({"Configurazione"})
-                     Assert.Equal({"Parametri Correttamente Modificati"}, Messages)
+                     Assert.Equal(2, Messages.Count)
+                     Assert.Contains("siglazie", Messages(0))
+                     Assert.Equal("Parametri Correttamente Modificati", Messages(1))
                  End Sub)
+            Assert.Equal("1 IMP", kept)
             Assert.Equal("1 ordini@example.it 127.0.0.1:2121 IMP NO", Sql("SELECT CONCAT_WS(' ',COUNT(*),MAX(mittente_mail),MAX(server_ftp),MAX(siglazie),MAX(disponibili)) FROM config"))
         Finally
             Sql("UPDATE config SET mittente_mail=NULL")
