@@ -256,7 +256,7 @@ Partial Public Class Form1
                 ' Rounds the price to three decimals through a string and back, under the current
                 ' culture.
                 prezzo = prezzo.ToString("0.000")
-                qta = Val(DataGridView2.Rows(i).Cells(5).Value)
+                qta = Val(Replace(DataGridView2.Rows(i).Cells(5).Value, ",", "."))
                 sconti = DataGridView2.Rows(i).Cells(6).Value
                 ivariga = DataGridView2.Rows(i).Cells(7).Value
 
@@ -584,9 +584,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Writes the cart grid back to the carrello table for the customer in row 0, column 0.
+    ''' Writes the cart grid back to the carrello table for the customer in Label34.
     ''' </summary>
     Private Sub Button27_Click(sender As System.Object, e As System.EventArgs) Handles Button27.Click
+        ' Declared before the Try, so that the Catch can close it and roll the save back.
+        Dim connection As New System.Data.Odbc.OdbcConnection()
         Try
 
 
@@ -644,12 +646,11 @@ Partial Public Class Form1
             imp = "NO"
 
 
-            Dim connection As System.Data.Odbc.OdbcConnection
-            connection = New System.Data.Odbc.OdbcConnection()
             connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_TEC & ";Password=" & MySQL_PASS & ";Option=3;"
 
 
-            codaltbase = codcli
+            ' The cart shown is Label34's, as Button10 loads it, also when every line was deleted.
+            codaltbase = Label34.Text
             Dim query As String
             query = "DELETE FROM " & tabelladaleggere & " where cliente=?"
 
@@ -657,14 +658,14 @@ Partial Public Class Form1
             Dim cmd As System.Data.Odbc.OdbcCommand
 
             connection.Open()
+            Dim transazione As System.Data.Odbc.OdbcTransaction = connection.BeginTransaction()
 
-            cmd = New System.Data.Odbc.OdbcCommand(query, connection)
+            cmd = New System.Data.Odbc.OdbcCommand(query, connection, transazione)
             ' The whole stored cart of this customer is deleted first and every grid row is then
-            ' inserted again, so saving replaces and never merges.
+            ' inserted again, in one transaction, so saving replaces and never merges.
             cmd.Parameters.AddWithValue("cliente", If(codaltbase, ""))
             nr = cmd.ExecuteNonQuery()
 
-            connection.Close()
 
             ' metto in testo nel mio carrello 
             lnr = DataGridView2.Rows.Count - 1
@@ -695,19 +696,13 @@ Partial Public Class Form1
                     iva = DataGridView2.Rows(i).Cells(7).Value
 
 
-                    ' ConnectionString can be set only while the connection is closed. The Close
-                    ' at the end of each pass allows this.
-                    connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_TEC & ";Password=" & MySQL_PASS & ";Option=3;"
-
                     query = "insert INTO " & tabelladaleggere & " (cliente,prodotto,descrizione,confezione,quantita,prezzo,sconto,iva,magazzino,codalt) VALUES (?,?,?,?,?,?,?,?,?,?)"
 
-
-                    connection.Open()
 
                     ' ODBC binds "?" placeholders by position, not by name, so the AddWithValue
                     ' calls must keep the order of the column list. Nothing values are sent as
                     ' empty strings.
-                    cmd = New System.Data.Odbc.OdbcCommand(query, connection)
+                    cmd = New System.Data.Odbc.OdbcCommand(query, connection, transazione)
                     cmd.Parameters.AddWithValue("cliente", If(codcli, ""))
                     cmd.Parameters.AddWithValue("prodotto", If(prodotto, ""))
                     cmd.Parameters.AddWithValue("descrizione", If(confliv, ""))
@@ -720,16 +715,18 @@ Partial Public Class Form1
                     cmd.Parameters.AddWithValue("codalt", If(codcliente, ""))
                     nr = cmd.ExecuteNonQuery()
 
-                    connection.Close()
-
                 Next
 
 
                 ' metto in testo nel mio carrello 
             End If
+            transazione.Commit()
+            connection.Close()
 
-        Catch
-
+        Catch ex As Exception
+            ' Closing with the transaction open keeps the stored cart as it was.
+            connection.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

@@ -27,10 +27,11 @@ Partial Public Class Form1
 
             Exit Sub
         End If
+        ' Declared before the Try, so that the Catch can close it and roll the order back.
+        Dim conn As New OdbcConnection
         Try
 
 
-            Dim conn As OdbcConnection
 
             Dim cmd As OdbcCommand
             Dim str_SQL As String
@@ -83,7 +84,6 @@ Partial Public Class Form1
             user = Configurazione.CONFIG("13")
             psw = Configurazione.CONFIG("14")
 
-            conn = New OdbcConnection
             conn.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & user & ";Password=" & psw & ";Option=3;"
 
             ' The reference joins the first cart row's first cell with the current date and time.
@@ -98,11 +98,11 @@ Partial Public Class Form1
             aliquota = Label70.Text
             note = TextBox8.Text
             str_SQL = "insert INTO " & tabella & " " & "(rifdoc,cliente,data,totale,export,note,pagamento) VALUES (?,?,?,?,?,?,?)"
-            ' Each statement opens and closes the connection on its own, with no transaction. If a
-            ' line insert fails, the header and earlier lines stay saved, the catch shows nothing
-            ' and the form stays open.
+            ' The header and every line are written in one transaction. If one fails, the catch
+            ' rolls them all back, shows the error and the form stays open.
             conn.Open()
-            cmd = New OdbcCommand(str_SQL, conn)
+            Dim transazione As OdbcTransaction = conn.BeginTransaction()
+            cmd = New OdbcCommand(str_SQL, conn, transazione)
             ' OdbcCommand binds ? placeholders by position, not by name, so these AddWithValue
             ' calls must stay in the same order as the column list above.
             cmd.Parameters.AddWithValue("rifdoc", If(rifdoc, ""))
@@ -113,7 +113,6 @@ Partial Public Class Form1
             cmd.Parameters.AddWithValue("note", note)
             cmd.Parameters.AddWithValue("pagamento", aliquota)
             Dim riga2 As Integer = cmd.ExecuteNonQuery()
-            conn.Close()
 
             '================QUI INIZIA IL PEZZO CHE CI PERMETTE DI MEMORIZZARE LE RIGHE==========================
 
@@ -144,9 +143,8 @@ Partial Public Class Form1
                 siva = DataGridView2.Rows(n_riga).Cells(7).Value
 
                 str_SQL = "insert INTO " & tabella & " " & "(rifdoc,cliente,prodotto,confezione,quantita,prezzo,SCONTO, descrizione,magazzino) VALUES (?,?,?,?,?,?,?,?,?)"
-                conn.Open()
 
-                cmd = New OdbcCommand(str_SQL, conn)
+                cmd = New OdbcCommand(str_SQL, conn, transazione)
                 ' Positional binding again: the nine values fill the columns in list order, so the
                 ' second value goes to cliente, the third to prodotto and so on, whatever the
                 ' parameter names say.
@@ -160,8 +158,9 @@ Partial Public Class Form1
                 cmd.Parameters.AddWithValue("descrizione", If(prodotto, ""))
                 cmd.Parameters.AddWithValue("magazzino", If(azienda, ""))
                 riga2 = cmd.ExecuteNonQuery()
-                conn.Close()
             Next
+            transazione.Commit()
+            conn.Close()
 
 
             ' The grid and total are reset only after every line is written, and before the stored
@@ -187,7 +186,9 @@ Partial Public Class Form1
 
             MsgBox("Ordine salvato Correttamente", MsgBoxStyle.Information)
             Me.Close()
-        Catch
+        Catch ex As Exception
+            conn.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -386,10 +387,9 @@ Partial Public Class Form1
             Else
 
 
-                ' Only "Filtro:" (all products) and "GrpMerc:" with a group other than "0" set a
-                ' query. Any other pair leaves str_SQL empty, so the command fails and the catch
-                ' leaves the grid cleared.
-                If Label53.Text = "Filtro:" Then
+                ' "Filtro:" and "GrpMerc:" with group "0" list all products, as Button1 does;
+                ' "GrpMerc:" with another group lists that group.
+                If Label53.Text = "Filtro:" Or Label54.Text = "0" Then
 
                     str_SQL = "SELECT *  FROM " & tabella & " WHERE PRG_LISTINI=1 AND (NGB_ANNO = " & annoolddays & " OR NGB_ANNO IS NULL) ORDER BY CKY_MERC,CDS_ART"
 

@@ -56,8 +56,7 @@ Partial Public Class Form1
     End Sub
 
     Sub TOTALI()
-        ' An empty quantity exits before the conversion below. Non-numeric text still throws
-        ' there.
+        ' An empty quantity exits here. Val reads non-numeric text as 0.
         If TextBox1.Text = "" Then Exit Sub
         Dim prezzo, scorpo As Decimal
         Dim prz As Decimal = 0
@@ -66,9 +65,9 @@ Partial Public Class Form1
         Dim desc As String
         Dim lenTxt As Integer
         Dim cont As Integer
-        qty = TextBox1.Text
+        qty = Val(TextBox1.Text)
         qty = qty.ToString("0.000")
-        prezzo = Val(Label7.Text)
+        prezzo = Val(Replace(Label7.Text, ",", "."))
         txt = TextBox2.Text
         desc = Val(Label48.Text)
         lenTxt = Len(txt)

@@ -114,6 +114,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub PricingALineShowsNetAndWithVat()
         Catalogue()
+        Sql("UPDATE prodotti SET NMP_PREZZO='7,50' WHERE CKY_ART='A002'")
         OnUi(Sub()
                  Dim f = OpenForm1()
                  Search(f, "sale")
@@ -122,6 +123,17 @@ Public Class Form1Tests
                  Assert.Equal({"€ 85.5", "€ 104.31"}, {f.Label8.Text, f.Label51.Text})
                  f.TextBox6.Text = "8"
                  Assert.Equal("€ 9.76", f.Label45.Text)
+                 ' A quantity that is not a number leaves the price to show.
+                 f.TextBox1.Text = "tre"
+                 Raise(f.TextBox6, "OnValidating", New ComponentModel.CancelEventArgs())
+                 Assert.Equal("€ 6.84", f.Label8.Text)
+                 ' A list price written with a decimal comma keeps its cents, on the line and in the cart.
+                 Search(f, "olio")
+                 f.TextBox1.Text = "1"
+                 f.TextBox2.Text = ""
+                 Assert.Equal("€ 7.5", f.Label8.Text)
+                 Click(f.Button3)
+                 Assert.Equal("7.50", f.Label41.Text)
              End Sub)
     End Sub
 
@@ -138,6 +150,17 @@ Public Class Form1Tests
                               f.DataGridView2.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray())
                  Assert.Equal({"3.24", "0.13", "3.37"}, {f.Label41.Text, f.Label36.Text, f.Label46.Text})
                  Assert.Equal("3", Sql("SELECT quantita FROM carrello WHERE cliente='C001' AND prodotto='A001' AND sconto='10'"))
+                 ' A save that fails on its first line (a discount longer than its column) says so
+                 ' and keeps the stored cart.
+                 Search(f, "olio")
+                 f.TextBox1.Text = "1"
+                 Click(f.Button3)
+                 Search(f, "pasta")
+                 f.TextBox1.Text = "3"
+                 f.TextBox2.Text = "12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50"
+                 Click(f.Button3)
+                 Assert.Contains("sconto", Messages.Single())
+                 Assert.Equal("A001 10,A002 ", Sql("SELECT GROUP_CONCAT(CONCAT_WS(' ',prodotto,sconto) ORDER BY id) FROM carrello WHERE cliente='C001'"))
              End Sub)
     End Sub
 
@@ -165,6 +188,13 @@ Public Class Form1Tests
                  Key(f.DataGridView2, Keys.Escape)
                  Assert.False(f.Panel3.Visible)
                  Assert.Equal("10+5", Sql("SELECT GROUP_CONCAT(sconto) FROM carrello WHERE cliente='C001'"))
+                 ' Deleting the last line empties the stored cart too.
+                 Click(f.Button7)
+                 f.DataGridView2.CurrentCell = f.DataGridView2.Rows(1).Cells(0)
+                 f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+                 Click(f.Button26)
+                 Key(f.DataGridView2, Keys.Escape)
+                 Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM carrello WHERE cliente='C001'")))
              End Sub)
     End Sub
 
@@ -193,6 +223,14 @@ Public Class Form1Tests
                  Click(f.Button7)
                  f.ComboBox1.SelectedIndex = 0
                  f.TextBox8.Text = "consegna lunedì"
+                 ' A line that fails (a discount longer than its column) saves no part of the order.
+                 f.DataGridView2.Rows(1).Cells(6).Value = "12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50"
+                 Answer(DialogResult.Yes)
+                 Click(f.Button12)
+                 Assert.Contains("SCONTO", Messages.Last())
+                 Assert.True(f.Visible)
+                 Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM oc_testata")))
+                 f.DataGridView2.Rows(1).Cells(6).Value = ""
                  Answer(DialogResult.Yes)
                  Click(f.Button12)
                  Assert.Equal("Ordine salvato Correttamente", Messages.Last())
