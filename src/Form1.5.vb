@@ -309,6 +309,7 @@ Partial Public Class Form1
             End While
         Catch
         End Try
+        conn.Close()
 
 
     End Sub
