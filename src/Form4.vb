@@ -120,6 +120,7 @@ Public Class Form4
                         ' re-sending an order does not add a second copy of its lines.
                         ftprequest.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
                         Dim respFTP As System.Net.FtpWebResponse = DirectCast(ftprequest.GetResponse(), System.Net.FtpWebResponse)
+                        respFTP.Close()
 
                     Catch
 
@@ -160,6 +161,8 @@ Public Class Form4
 
                     tablereader = fcomando.ExecuteReader
 
+                    ' The customer's name, looked up from CLIENTI into grid cell 3, ends both records.
+                    descliente = DataGridView2.Rows(i).Cells(3).Value
                     ' Type-1 record: one line per matching oc_testata row, with fields from
                     ' columns 1, 2, 3, 6 and 7, each followed by ';'.
                     While tablereader.Read = True
@@ -181,8 +184,6 @@ Public Class Form4
                             note = "0"
                         End Try
 
-                        ' descliente is set only in the type-2 loop below, so here it holds the
-                        ' value from the previous document, or is empty for the first one.
                         outstr = ("1;" & doc2 & ";" & articolo & ";" & vqta & ";" & colli & ";" & note & ";" & descliente & ";")
                         myWriter2.WriteLine(outstr)
                     End While
@@ -210,7 +211,6 @@ Public Class Form4
                         colli = tablereader.GetString(7)
                         data = tablereader.GetString(8)
                         riga = tablereader.GetString(4)
-                        descliente = Label7.Text
                         ' System.DateTime.Now is formatted with the current culture, so the
                         ' timestamp layout depends on the machine's regional settings.
                         outstr = ("2;" & doc2 & ";" & articolo & ";" & vqta & ";" & riga & ";" & note & ";" & colli & ";" & data & ";" & System.DateTime.Now & ";" & pathfox & ";" & descliente & ";")
@@ -422,8 +422,8 @@ Public Class Form4
                 ' longer holds the header query. The open reader myReader2 is not affected.
                 stsql = "SELECT * FROM CLIENTI where CKY_CNT=?"
                 MyCon2.Open()
-                ' The lookup runs on MyCon, the same connection myReader2 is still reading from.
-                Dim acttable As OdbcCommand = New Odbc.OdbcCommand(stsql, MyCon)
+                ' The lookup runs on MyCon2, since myReader2 is still reading from MyCon.
+                Dim acttable As OdbcCommand = New Odbc.OdbcCommand(stsql, MyCon2)
                 acttable.Parameters.AddWithValue("@cky_cnt", conto)
                 Dim tablereader As OdbcDataReader = acttable.ExecuteReader
                 ' If no CLIENTI row matches, vcliente keeps the name from the previous header row,
@@ -445,6 +445,7 @@ Public Class Form4
                 DataGridView2.Rows.Add(rifdo, data, conto, vcliente, sconto, vexport, nettoriga)
 
             End While
+            MyCon.Close()
 
 
         Catch ex As Exception
@@ -513,6 +514,7 @@ Public Class Form4
                 comment = myread_conf.GetString(12)
                 email_to = myread_conf.GetString(13)
             End While
+            myconf_conf.Close()
 
 
             Dim message As New System.Net.Mail.MailMessage()
@@ -529,6 +531,7 @@ Public Class Form4
             Dim at As New System.Net.Mail.Attachment("C:\telreTo\export\ordini.csv")
             message.Attachments.Add(at)
             mailClient.Send(message)
+            message.Dispose()
             MsgBox("E-mail Inviata Correttamente a :" & email_to, MsgBoxStyle.Information)
         Catch
             MsgBox("Invio E-mail Fallito :", MsgBoxStyle.Critical)
@@ -543,9 +546,9 @@ Public Class Form4
 
         a = Val(Ts_label1.Text)
 
-        doc = DataGridView2.Rows(a).Cells(1).Value
         '--------------------------------------------------------------------------------------------------------------------------------
         Try
+            doc = DataGridView2.Rows(a).Cells(1).Value
             Dim mydialog As New MsgBoxResult
             mydialog = MsgBox("Hai scelto di Eliminare la riga dello storico...Continuare?", MsgBoxStyle.YesNo)
             If (mydialog = MsgBoxResult.Yes) Then
@@ -577,6 +580,7 @@ Public Class Form4
                 Myconf = New Odbc.OdbcCommand(intestazione, MyCon)
                 Myconf.Parameters.AddWithValue("@rifdoc", If(doc, ""))
                 a1 = Myconf.ExecuteNonQuery
+                MyCon.Close()
                 MsgBox("Operazione di Cancellazione eseguita correttamente", MsgBoxStyle.Information)
                 Button1_Click(sender, e)
 
@@ -645,6 +649,7 @@ Public Class Form4
                 smtpuser = myread_conf.GetString(7) ' usernamemagazzino
                 smtppassword = myread_conf.GetString(8) 'passwordmagazzino
             End While
+            myconf_conf.Close()
 
             '------------------------------------------------------------------------------------------------------
             Dim doc As String
@@ -802,10 +807,10 @@ Public Class Form4
         Dim rif As String
         '-----------------------RECUPERO DOC SELEZIONATO-----------------------------------------------
         a = Val(Ts_label1.Text)
-        rif = DataGridView2.Rows(a).Cells(1).Value
 
         '--------------------------------------------------------------------------------------------------------------------------------
         Try
+            rif = DataGridView2.Rows(a).Cells(1).Value
             Dim mydialog As New MsgBoxResult
             mydialog = MsgBox("Hai scelto di cambiare lo stato del Documento. Lo stesso verrà impostato come EXPORT=NO e verrà inviato nella prossima esportazione. Vuoi procedere?", MsgBoxStyle.YesNo)
             If (mydialog = MsgBoxResult.Yes) Then
