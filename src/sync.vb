@@ -120,6 +120,10 @@ Public Class sync
                                     "Option=3;"
 
             Dim chioma As String
+            ' Each archive is emptied and loaded in its own transaction, so one that fails to
+            ' load keeps its rows; its error is kept and shown once all are done.
+            Dim transazione As System.Data.Odbc.OdbcTransaction = Nothing
+            Dim errori As String = ""
 
 
             Try
@@ -128,18 +132,22 @@ Public Class sync
 
                 dbconn.Open()
 
-                dbcmd = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                dbcmd = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd.ExecuteNonQuery()
                 Application.DoEvents()
                 Label3.Text = "Importa Articoli in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_arti.csv' INTO TABLE " + TABELLA + "_arti  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd.ExecuteNonQuery()
+                transazione.Commit()
 
-            Catch
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
 
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
 
@@ -149,7 +157,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_arti_listini"
 
-                Dim dbcmd1 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd1 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd1.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -157,12 +166,15 @@ Public Class sync
                 Label3.Text = "Importa listini in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_arti_listini.csv' INTO TABLE " + TABELLA + "_arti_listini  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd1 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd1 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd1.ExecuteNonQuery()
+                transazione.Commit()
 
-            Catch
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
 
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
 
@@ -171,7 +183,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_alias"
 
-                Dim dbcmd2 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd2 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd2.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -179,12 +192,15 @@ Public Class sync
                 Label3.Text = "Importa alias in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_alias.csv' INTO TABLE " + TABELLA + "_alias  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd2 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd2 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd2.ExecuteNonQuery()
+                transazione.Commit()
 
-            Catch
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
 
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'anamer
@@ -193,7 +209,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_anamer"
 
-                Dim dbcmd3 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd3 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd3.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -201,11 +218,14 @@ Public Class sync
                 Label3.Text = "Importa anamer in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_anamer.csv' INTO TABLE " + TABELLA + "_anamer  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd3 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd3 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd3.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
 
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'ananatart
@@ -214,7 +234,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_ananatart"
 
-                Dim dbcmd4 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd4 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd4.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -222,10 +243,13 @@ Public Class sync
                 Label3.Text = "Importa ananatart in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_ananatart.csv' INTO TABLE " + TABELLA + "_ananatart  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd4 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd4 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd4.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'prez
@@ -233,7 +257,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_prez"
 
-                Dim dbcmd5 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd5 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd5.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -241,10 +266,13 @@ Public Class sync
                 Label3.Text = "Importa prez in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_prez.csv' INTO TABLE " + TABELLA + "_prez  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd5 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd5 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd5.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'rudt
@@ -252,7 +280,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_rudt"
 
-                Dim dbcmd6 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd6 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd6.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -260,10 +289,13 @@ Public Class sync
                 Label3.Text = "Importa rudt in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_rudt.csv' INTO TABLE " + TABELLA + "_rudt  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd6 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd6 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd6.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'pico
@@ -271,7 +303,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_pico"
 
-                Dim dbcmd7 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd7 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd7.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -279,10 +312,13 @@ Public Class sync
                 Label3.Text = "Importa pico in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_pico.csv' INTO TABLE " + TABELLA + "_pico  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd7 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd7 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd7.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'artp_qta
@@ -290,7 +326,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_artp_qta"
 
-                Dim dbcmd8 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd8 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd8.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -298,10 +335,13 @@ Public Class sync
                 Label3.Text = "Importa artp_qta in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_artp_qta.csv' INTO TABLE " + TABELLA + "_artp_qta  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd8 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd8 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd8.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'scad_d
@@ -309,7 +349,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_scad_d"
 
-                Dim dbcmd9 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd9 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd9.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -317,10 +358,13 @@ Public Class sync
                 Label3.Text = "Importa scad_d in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_scad_d.csv' INTO TABLE " + TABELLA + "_scad_d  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd9 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd9 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd9.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'scad_m
@@ -328,7 +372,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_scad_m"
 
-                Dim dbcmd10 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd10 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd10.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -336,10 +381,13 @@ Public Class sync
                 Label3.Text = "Importa scad_m in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_scad_m.csv' INTO TABLE " + TABELLA + "_scad_m  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd10 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd10 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd10.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'ordc_d
@@ -347,7 +395,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_ordc_d"
 
-                Dim dbcmd11 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd11 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd11.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -355,10 +404,13 @@ Public Class sync
                 Label3.Text = "Importa ordc_d in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_ordc_d.csv' INTO TABLE " + TABELLA + "_ordc_d  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd11 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd11 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd11.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'vidcd
@@ -366,7 +418,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_vidcd"
 
-                Dim dbcmd12 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd12 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd12.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -374,10 +427,13 @@ Public Class sync
                 Label3.Text = "Importa vidcd in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_vidcd.csv' INTO TABLE " + TABELLA + "_vidcd  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd12 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd12 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd12.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'pico_vid
@@ -385,7 +441,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_pico_vid"
 
-                Dim dbcmd13 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd13 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd13.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -393,10 +450,13 @@ Public Class sync
                 Label3.Text = "Importa pico_vid in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_pico_vid.csv' INTO TABLE " + TABELLA + "_pico_vid  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd13 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd13 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd13.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'artm_for
@@ -404,7 +464,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_artm_for"
 
-                Dim dbcmd14 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd14 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd14.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -412,10 +473,13 @@ Public Class sync
                 Label3.Text = "Importa artm_for in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_artm_for.csv' INTO TABLE " + TABELLA + "_artm_for  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd14 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd14 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd14.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'ordf_d
@@ -423,7 +487,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_ordf_d"
 
-                Dim dbcmd15 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd15 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd15.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -431,10 +496,13 @@ Public Class sync
                 Label3.Text = "Importa ordf_d in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_ordf_d.csv' INTO TABLE " + TABELLA + "_ordf_d  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd15 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd15 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd15.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'artp_ordi
@@ -442,7 +510,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_artp_ordi"
 
-                Dim dbcmd16 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd16 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd16.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -450,10 +519,13 @@ Public Class sync
                 Label3.Text = "Importa artp_ordi in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_artp_ordi.csv' INTO TABLE " + TABELLA + "_artp_ordi  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd16 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd16 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd16.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'artm_vid
@@ -461,7 +533,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_artm_vid"
 
-                Dim dbcmd17 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd17 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd17.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -469,10 +542,13 @@ Public Class sync
                 Label3.Text = "Importa artm_vid in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_artm_vid.csv' INTO TABLE " + TABELLA + "_artm_vid  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd17 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd17 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd17.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'vidad
@@ -480,7 +556,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_vidad"
 
-                Dim dbcmd18 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd18 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd18.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -488,10 +565,13 @@ Public Class sync
                 Label3.Text = "Importa _vidad in corso... "
 
                 chioma = "LOAD data local infile 'import/imp_vidad.csv' INTO TABLE " + TABELLA + "_vidad  FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd18 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd18 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd18.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             'tpagam_anapag
@@ -499,7 +579,8 @@ Public Class sync
 
                 chioma = "DELETE FROM " + TABELLA + "_tpagam_anapag"
 
-                Dim dbcmd19 As New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                transazione = dbconn.BeginTransaction()
+                Dim dbcmd19 As New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd19.ExecuteNonQuery()
 
                 Application.DoEvents()
@@ -509,13 +590,17 @@ Public Class sync
                 chioma = "LOAD data local infile 'import/imp_tpagam_anapag.csv' INTO TABLE " + TABELLA + "_tpagam_anapag" _
                                 & " FIELDS TERMINATED BY ',' OPTIONALLY ENCLOSED BY '""'" _
                             & " ESCAPED BY '\\' LINES TERMINATED BY '\n' "
-                dbcmd19 = New System.Data.Odbc.OdbcCommand(chioma, dbconn)
+                dbcmd19 = New System.Data.Odbc.OdbcCommand(chioma, dbconn, transazione)
                 dbcmd19.ExecuteNonQuery()
-            Catch
+                transazione.Commit()
+            Catch ex As Exception
+                errori = errori & ex.Message & vbCrLf
             Finally
+                If transazione IsNot Nothing Then transazione.Dispose()
 
             End Try
             dbconn.Close()
+            If errori <> "" Then Throw New Exception(errori)
 
             Application.DoEvents()
             Label3.Text = "Aggiornamento Eseguito con SUCCESSO!!!"
