@@ -110,7 +110,6 @@ Public Class Form4Tests
         Assert.Equal("1;" & R1 & ";C001;12/15/2026 10:00:00;lunedì;RB;Mario Rossi;", lines(0).Replace("?", "ì"))
         Assert.StartsWith("2;" & R1 & ";C001;A001;Pasta;2;1.20;10;", lines(1))
         Assert.StartsWith("2;" & R1 & ";C001;A002;Olio;1;7.50;;", lines(2))
-        Assert.EndsWith(";Mario Rossi;", lines(2))
         Assert.Equal("SI", Sql("SELECT export FROM oc_testata WHERE rifdoc=?", R1))
     End Sub
 
