@@ -1,6 +1,9 @@
 ''' <summary>The sales screen: jobs 1 to 12 of JOBS.md, then the rules they rest on.</summary>
 Public Class Form1Tests
 
+    ''' <summary>A nine-part discount chain longer than the sconto columns (50 characters).</summary>
+    Private Const TooLongDiscount As String = "12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50"
+
     Private Shared Function Codes(f As Global.SELL.Form1) As String()
         Return f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
     End Function
@@ -157,7 +160,7 @@ Public Class Form1Tests
                  Click(f.Button3)
                  Search(f, "pasta")
                  f.TextBox1.Text = "3"
-                 f.TextBox2.Text = "12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50"
+                 f.TextBox2.Text = TooLongDiscount
                  Click(f.Button3)
                  Assert.Contains("sconto", Messages.Single())
                  Assert.Equal("A001 10,A002 ", Sql("SELECT GROUP_CONCAT(CONCAT_WS(' ',prodotto,sconto) ORDER BY id) FROM carrello WHERE cliente='C001'"))
@@ -224,7 +227,7 @@ Public Class Form1Tests
                  f.ComboBox1.SelectedIndex = 0
                  f.TextBox8.Text = "consegna lunedì"
                  ' A line that fails (a discount longer than its column) saves no part of the order.
-                 f.DataGridView2.Rows(1).Cells(6).Value = "12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50+12.50"
+                 f.DataGridView2.Rows(1).Cells(6).Value = TooLongDiscount
                  Answer(DialogResult.Yes)
                  Click(f.Button12)
                  Assert.Contains("SCONTO", Messages.Last())
