@@ -24,7 +24,14 @@ Public Class ConfigurazioneTests
     End Sub
 
     Private Shared Function Connected() As String
-        Return CStr(Sql("SELECT VARIABLE_VALUE FROM information_schema.GLOBAL_STATUS WHERE VARIABLE_NAME='THREADS_CONNECTED'"))
+        ' A connection just closed, such as the previous read's, still counts for a moment: read until two reads agree.
+        Dim last As String, count As String = Nothing
+        Do
+            last = count
+            Threading.Thread.Sleep(200)
+            count = CStr(Sql("SELECT VARIABLE_VALUE FROM information_schema.GLOBAL_STATUS WHERE VARIABLE_NAME='THREADS_CONNECTED'"))
+        Loop Until count = last
+        Return count
     End Function
 
     <Fact>
