@@ -1,8 +1,5 @@
 Imports System.Data
 Imports System.Data.Odbc
-Imports SELL.funzioni
-Imports Ionic.Zip
-Imports System.IO
 ''' <summary>
 ''' Settings form. All parameters live in one row of the config table. The readers keep whatever the
 ''' last row returned, so saving deletes every row before it inserts.
@@ -21,8 +18,7 @@ Public Class Configurazione
 
             ' These start as Nothing. A key whose column is NULL in every row, or read from an
             ' empty table, therefore yields Nothing.
-            Dim Pippo, Pippo1, Pippo2, Pippo3, Pippo4, Pippo5, Pippo6, Pippo7, Pippo8, Pippo9, Pippo10, Pippo11, Pippo12, Pippo13, Pippo14, Pippo15, Pippo16, Pippo17, Pippo18, Pippo19, Pippo20, pippo21 As Object
-            Dim NumRecord As Integer = 0
+            Dim anno_gestione, costi, totdoc_visible, mittente_mail, smtp_mail, oggetto_mail, testo_mail, dest_mail, tip_db, porta_db, server_ftp, utente_ftp, pw_ftp, import_ftp, export_ftp, siglazie As Object
 
             'Creo la query per leggere   LA TABELLA CONFIG
             Dim NOME_TABELLA As String = "Config"
@@ -34,7 +30,7 @@ Public Class Configurazione
             Dim UTENTE_DB As Object = "root"
             Dim PASSWORD_DB As Object = "root"
 
-            Dim gest_azi1 As Object
+            Dim disponibili As Object
 
             'Creo un oggetto connesione
             Dim ConnessioneDB As New OdbcConnection
@@ -73,39 +69,39 @@ Public Class Configurazione
                 ' that variable at its previous value, possibly one from an earlier row, instead
                 ' of abandoning the row. Ordinal 0, idconfig, is never read.
                 Try
-                    Pippo = Risultato.GetString(1)
+                    anno_gestione = Risultato.GetString(1)
                 Catch
                 End Try
                 Try
-                    Pippo1 = Risultato.GetString(2)
+                    costi = Risultato.GetString(2)
                 Catch
                 End Try
                 Try
-                    Pippo17 = Risultato.GetString(3)
+                    totdoc_visible = Risultato.GetString(3)
                 Catch
                 End Try
                 Try
-                    Pippo3 = Risultato.GetString(4)
+                    mittente_mail = Risultato.GetString(4)
                 Catch
                 End Try
                 Try
-                    Pippo8 = Risultato.GetString(5)
+                    smtp_mail = Risultato.GetString(5)
                 Catch
                 End Try
                 Try
-                    Pippo5 = Risultato.GetString(6)
+                    oggetto_mail = Risultato.GetString(6)
                 Catch
                 End Try
                 Try
-                    Pippo7 = Risultato.GetString(7)
+                    testo_mail = Risultato.GetString(7)
                 Catch
                 End Try
                 Try
-                    Pippo2 = Risultato.GetString(8)
+                    dest_mail = Risultato.GetString(8)
                 Catch
                 End Try
                 Try
-                    Pippo18 = Risultato.GetString(9)
+                    tip_db = Risultato.GetString(9)
                 Catch
                 End Try
                 Try
@@ -117,7 +113,7 @@ Public Class Configurazione
                 Catch
                 End Try
                 Try
-                    Pippo9 = Risultato.GetString(12)
+                    porta_db = Risultato.GetString(12)
                 Catch
                 End Try
                 Try
@@ -129,78 +125,78 @@ Public Class Configurazione
                 Catch
                 End Try
                 Try
-                    Pippo11 = Risultato.GetString(15)
+                    server_ftp = Risultato.GetString(15)
                 Catch
                 End Try
                 Try
-                    Pippo20 = Risultato.GetString(16)
+                    utente_ftp = Risultato.GetString(16)
                 Catch
                 End Try
                 Try
-                    pippo21 = Risultato.GetString(17)
+                    pw_ftp = Risultato.GetString(17)
                 Catch
                 End Try
                 Try
-                    Pippo4 = Risultato.GetString(18)
+                    import_ftp = Risultato.GetString(18)
                 Catch
                 End Try
                 Try
-                    Pippo6 = Risultato.GetString(19)
+                    export_ftp = Risultato.GetString(19)
                 Catch
                 End Try
                 Try
-                    Pippo10 = Risultato.GetString(20)
+                    siglazie = Risultato.GetString(20)
                 Catch
                 End Try
                 Try
-                    gest_azi1 = Risultato.GetString(21)
+                    disponibili = Risultato.GetString(21)
                 Catch
                 End Try
 
             End While
 
             If CAMPO = "1" Then
-                CAMPO = Pippo
+                CAMPO = anno_gestione
             ElseIf CAMPO = "2" Then
-                CAMPO = Pippo1
+                CAMPO = costi
             ElseIf CAMPO = "3" Then
-                CAMPO = Pippo17
+                CAMPO = totdoc_visible
             ElseIf CAMPO = "4" Then
-                CAMPO = Pippo3
+                CAMPO = mittente_mail
             ElseIf CAMPO = "5" Then
-                CAMPO = Pippo8
+                CAMPO = smtp_mail
             ElseIf CAMPO = "6" Then
-                CAMPO = Pippo5
+                CAMPO = oggetto_mail
             ElseIf CAMPO = "7" Then
-                CAMPO = Pippo7
+                CAMPO = testo_mail
             ElseIf CAMPO = "8" Then
-                CAMPO = Pippo2
+                CAMPO = dest_mail
             ElseIf CAMPO = "9" Then
-                CAMPO = Pippo18
+                CAMPO = tip_db
             ElseIf CAMPO = "10" Then
                 CAMPO = SERVER_DB
             ElseIf CAMPO = "11" Then
                 CAMPO = NOME_DB
             ElseIf CAMPO = "12" Then
-                CAMPO = Pippo9
+                CAMPO = porta_db
             ElseIf CAMPO = "13" Then
                 CAMPO = UTENTE_DB
             ElseIf CAMPO = "14" Then
                 CAMPO = PASSWORD_DB
             ElseIf CAMPO = "15" Then
-                CAMPO = Pippo11
+                CAMPO = server_ftp
             ElseIf CAMPO = "16" Then
-                CAMPO = Pippo20
+                CAMPO = utente_ftp
             ElseIf CAMPO = "17" Then
-                CAMPO = pippo21
+                CAMPO = pw_ftp
             ElseIf CAMPO = "18" Then
-                CAMPO = Pippo4
+                CAMPO = import_ftp
             ElseIf CAMPO = "19" Then
-                CAMPO = Pippo6
+                CAMPO = export_ftp
             ElseIf CAMPO = "20" Then
-                CAMPO = Pippo10
+                CAMPO = siglazie
             ElseIf CAMPO = "21" Then
-                CAMPO = gest_azi1
+                CAMPO = disponibili
             End If
             ConnessioneDB.Close()
         Catch ex As Exception
@@ -219,19 +215,16 @@ Public Class Configurazione
     ''' TextBox14. CONFIG and the Load handler read from localhost/IMP_RP.
     ''' </summary>
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
-        Dim ApriDB, NumRecord As Integer
         Dim NOME_TABELLA As String = "config"
-        Dim SERVER_DB As String = TextBox1.Text
-        ApriDB = 0
-        Dim gest_az1, costi, tot_doc_v, mitt_mail, smtpmail, ogg_mail, testo_mail As Object
-        Dim dest_mail, tipo_dbx, nome_dbx, serv_dbx, utente_dbx, pw_dbx, porta_dbx As Object
+        Dim anno_gestione, costi, tot_doc_v, mitt_mail, smtpmail, ogg_mail, testo_mail As Object
+        Dim dest_mail, tipo_dbx, serv_dbx, utente_dbx, pw_dbx, porta_dbx As Object
         Dim server_ftp, ut_ftp, pw_ftp, import_ftp, export_ftp As Object
-        Dim nome_dbx1 As Object = TextBox14.Text
+        Dim nome_dbx As Object = TextBox14.Text
         Dim siglazie As Object = TextBox15.Text
 
         'Creo un oggetto connesione
         Dim ConnessioneDB As New OdbcConnection
-        gest_az1 = ComboBox6.Text
+        anno_gestione = ComboBox6.Text
         costi = ComboBox7.Text
         tot_doc_v = ComboBox3.Text
         tipo_dbx = ComboBox2.Text
@@ -239,7 +232,6 @@ Public Class Configurazione
         porta_dbx = TextBox3.Text
         utente_dbx = TextBox4.Text
         pw_dbx = TextBox2.Text
-        tot_doc_v = ComboBox3.Text
         mitt_mail = TextBox8.Text
         smtpmail = ComboBox1.Text
         ogg_mail = TextBox9.Text
@@ -250,13 +242,12 @@ Public Class Configurazione
         pw_ftp = TextBox7.Text
         import_ftp = TextBox12.Text
         export_ftp = TextBox13.Text
-        siglazie = TextBox15.Text
-        Dim sigla_az As Object = ComboBox4.Text
+        Dim disponibili As Object = ComboBox4.Text
         Try
             'Stringa di connesione
             ConnessioneDB.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};" & _
             "Server=" & serv_dbx & ";" & _
-            "Database=" & nome_dbx1 & ";" & _
+            "Database=" & nome_dbx & ";" & _
             "User=" & utente_dbx & ";" & _
             "Password=" & pw_dbx & ";" & _
             "Option=3;"
@@ -267,7 +258,7 @@ Public Class Configurazione
             ' ODBC binds ? markers by position, not by name, so this array must follow the column
             ' list in sSQL2 exactly. The last item, from ComboBox4, fills disponibili; siglazie
             ' comes from TextBox15.
-            Dim valori() As Object = {gest_az1, costi, tot_doc_v, mitt_mail, smtpmail, ogg_mail, testo_mail, dest_mail, tipo_dbx, serv_dbx, porta_dbx, utente_dbx, pw_dbx, nome_dbx1, server_ftp, ut_ftp, pw_ftp, import_ftp, export_ftp, siglazie, sigla_az}
+            Dim valori() As Object = {anno_gestione, costi, tot_doc_v, mitt_mail, smtpmail, ogg_mail, testo_mail, dest_mail, tipo_dbx, serv_dbx, porta_dbx, utente_dbx, pw_dbx, nome_dbx, server_ftp, ut_ftp, pw_ftp, import_ftp, export_ftp, siglazie, disponibili}
 
             ' Runs before the insert so that only the new row remains. Both run in one
             ' transaction, so if the insert fails the Close in the Catch rolls the delete back.
@@ -315,8 +306,7 @@ Public Class Configurazione
     Private Sub Configurazione_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
-            Dim Pippo, Pippo1, Pippo2, Pippo3, Pippo4, Pippo5, Pippo6, Pippo7, Pippo8, Pippo9, Pippo10, Pippo11, Pippo12, Pippo13, Pippo14, Pippo15, Pippo16, Pippo17, Pippo18, Pippo19, Pippo20, gest_azi1 As Object
-            Dim NumRecord As Integer = 0
+            Dim anno_gestione, costi, totdoc_visible, mittente_mail, smtp_mail, oggetto_mail, testo_mail, dest_mail, tip_db, porta_db, server_ftp, utente_ftp, pw_ftp, import_ftp, export_ftp, siglazie, disponibili As Object
 
             'Creo la query per leggere   LA TABELLA CONFIG
             Dim NOME_TABELLA As String = "Config"
@@ -358,39 +348,39 @@ Public Class Configurazione
             While Risultato.Read()
 
                 Try
-                    Pippo = Risultato.GetString(1)
+                    anno_gestione = Risultato.GetString(1)
                 Catch
                 End Try
                 Try
-                    Pippo1 = Risultato.GetString(2)
+                    costi = Risultato.GetString(2)
                 Catch
                 End Try
                 Try
-                    Pippo17 = Risultato.GetString(3)
+                    totdoc_visible = Risultato.GetString(3)
                 Catch
                 End Try
                 Try
-                    Pippo3 = Risultato.GetString(4)
+                    mittente_mail = Risultato.GetString(4)
                 Catch
                 End Try
                 Try
-                    Pippo8 = Risultato.GetString(5)
+                    smtp_mail = Risultato.GetString(5)
                 Catch
                 End Try
                 Try
-                    Pippo5 = Risultato.GetString(6)
+                    oggetto_mail = Risultato.GetString(6)
                 Catch
                 End Try
                 Try
-                    Pippo7 = Risultato.GetString(7)
+                    testo_mail = Risultato.GetString(7)
                 Catch
                 End Try
                 Try
-                    Pippo2 = Risultato.GetString(8)
+                    dest_mail = Risultato.GetString(8)
                 Catch
                 End Try
                 Try
-                    Pippo18 = Risultato.GetString(9)
+                    tip_db = Risultato.GetString(9)
                 Catch
                 End Try
                 Try
@@ -402,7 +392,7 @@ Public Class Configurazione
                 Catch
                 End Try
                 Try
-                    Pippo9 = Risultato.GetString(12)
+                    porta_db = Risultato.GetString(12)
                 Catch
                 End Try
                 Try
@@ -414,69 +404,69 @@ Public Class Configurazione
                 Catch
                 End Try
                 Try
-                    Pippo11 = Risultato.GetString(15)
+                    server_ftp = Risultato.GetString(15)
                 Catch
                 End Try
                 Try
-                    Pippo20 = Risultato.GetString(16)
+                    utente_ftp = Risultato.GetString(16)
                 Catch
                 End Try
                 Try
-                    Pippo19 = Risultato.GetString(17)
+                    pw_ftp = Risultato.GetString(17)
                 Catch
                 End Try
                 Try
-                    Pippo4 = Risultato.GetString(18)
+                    import_ftp = Risultato.GetString(18)
                 Catch
                 End Try
                 Try
-                    Pippo6 = Risultato.GetString(19)
+                    export_ftp = Risultato.GetString(19)
                 Catch
                 End Try
                 Try
-                    Pippo10 = Risultato.GetString(20)
+                    siglazie = Risultato.GetString(20)
                 Catch
                 End Try
                 Try
-                    gest_azi1 = Risultato.GetString(21)
+                    disponibili = Risultato.GetString(21)
                 Catch
                 End Try
                 ' Assigned inside the loop, so with several rows each control ends with the last
                 ' non-NULL value seen for its column.
                 Try
-                    ComboBox6.Text = Pippo
+                    ComboBox6.Text = anno_gestione
                 Catch
                 End Try
                 Try
-                    ComboBox7.Text = Pippo1
+                    ComboBox7.Text = costi
                 Catch
                 End Try
                 Try
-                    ComboBox3.Text = Pippo17
+                    ComboBox3.Text = totdoc_visible
                 Catch
                 End Try
                 Try
-                    TextBox8.Text = Pippo3
+                    TextBox8.Text = mittente_mail
                 Catch
                 End Try
                 Try
-                    ComboBox1.Text = Pippo8
+                    ComboBox1.Text = smtp_mail
                 Catch
                 End Try
                 Try
-                    TextBox9.Text = Pippo5
+                    TextBox9.Text = oggetto_mail
                 Catch
                 End Try
                 Try
-                    TextBox10.Text = Pippo7
+                    TextBox10.Text = testo_mail
                 Catch
                 End Try
                 Try
-                    TextBox11.Text = Pippo2
+                    TextBox11.Text = dest_mail
                 Catch
                 End Try
                 Try
-                    ComboBox2.Text = Pippo18
+                    ComboBox2.Text = tip_db
                 Catch
                 End Try
                 Try
@@ -484,7 +474,7 @@ Public Class Configurazione
                 Catch
                 End Try
                 Try
-                    TextBox3.Text = Pippo9
+                    TextBox3.Text = porta_db
                 Catch
                 End Try
                 Try
@@ -500,31 +490,31 @@ Public Class Configurazione
                 Catch
                 End Try
                 Try
-                    TextBox5.Text = Pippo11
+                    TextBox5.Text = server_ftp
                 Catch
                 End Try
                 Try
-                    TextBox6.Text = Pippo20
+                    TextBox6.Text = utente_ftp
                 Catch
                 End Try
                 Try
-                    TextBox7.Text = Pippo19
+                    TextBox7.Text = pw_ftp
                 Catch
                 End Try
                 Try
-                    TextBox12.Text = Pippo4
+                    TextBox12.Text = import_ftp
                 Catch
                 End Try
                 Try
-                    TextBox13.Text = Pippo6
+                    TextBox13.Text = export_ftp
                 Catch
                 End Try
                 Try
-                    TextBox15.Text = Pippo10
+                    TextBox15.Text = siglazie
                 Catch
                 End Try
                 Try
-                    ComboBox4.Text = gest_azi1
+                    ComboBox4.Text = disponibili
                 Catch
                 End Try
             End While
@@ -550,12 +540,11 @@ Public Class Configurazione
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Try
-            Dim server_db, porta_db, utente_db, pw_db, db_esistente As Object
-            server_db = (TextBox1.Text)
-            porta_db = (TextBox3.Text)
-            utente_db = (TextBox4.Text)
-            pw_db = (TextBox2.Text)
-            db_esistente = (TextBox14.Text)
+            Dim server_db, utente_db, pw_db, db_esistente As Object
+            server_db = TextBox1.Text
+            utente_db = TextBox4.Text
+            pw_db = TextBox2.Text
+            db_esistente = TextBox14.Text
 
             Dim connessione As New OdbcConnection
             Dim comando As OdbcCommand, sql_update As Object, reader_provv As OdbcDataReader
@@ -610,12 +599,11 @@ Public Class Configurazione
         Catch ex2 As Exception
             MsgBox(ex2.Message)
             Try
-                Dim server_db, porta_db, utente_db, pw_db, db_esistente As Object
-                server_db = (TextBox1.Text)
-                porta_db = (TextBox3.Text)
-                utente_db = (TextBox4.Text)
-                pw_db = (TextBox2.Text)
-                db_esistente = (TextBox14.Text)
+                Dim server_db, utente_db, pw_db, db_esistente As Object
+                server_db = TextBox1.Text
+                utente_db = TextBox4.Text
+                pw_db = TextBox2.Text
+                db_esistente = TextBox14.Text
 
                 Dim connessione As New OdbcConnection
                 Dim comando As OdbcCommand, sql_update As Object, reader_provv As OdbcDataReader
