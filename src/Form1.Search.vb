@@ -15,7 +15,6 @@ Partial Public Class Form1
         Dim annoin As Double
 
         Dim sqlString As String
-        Dim visvis As String
         Dim clcount
         clcount = Label4.Text
         Dim parametri As New List(Of String)
@@ -27,21 +26,18 @@ Partial Public Class Form1
         If Val(Label32.Text) <= Val(Label4.Text) And Val(Label4.Text) <> 0 Then Exit Sub
 
         Dim table As String = "prodotti"
-        Dim tabprezzi As String = "IMP_RP"
 
         Dim server As String = Configurazione.CONFIG("10")
         Dim DatabaseX As String = Configurazione.CONFIG("11")
-        Dim User As String = Configurazione.CONFIG("12")
-        Dim agenda As String = Configurazione.CONFIG("13")
+        Dim utente As String = Configurazione.CONFIG("13")
         Dim pass As String = Configurazione.CONFIG("14")
         Dim annoscorta As String = Configurazione.CONFIG("1")
-        Dim listiniscorta As String = Configurazione.CONFIG("20")
-        Dim utf As String = Configurazione.CONFIG("21")
+        Dim disponibili As String = Configurazione.CONFIG("21")
         Dim A As Integer
         Dim MySqlConn As System.Data.Odbc.OdbcConnection
         MySqlConn = New System.Data.Odbc.OdbcConnection
         ' The login name comes from CONFIG("13").
-        MySqlConn.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" + server + ";Database=" + DatabaseX + ";User=" + agenda + ";Password=" + pass + ";Option=3;"
+        MySqlConn.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" + server + ";Database=" + DatabaseX + ";User=" + utente + ";Password=" + pass + ";Option=3;"
 
         Dim annodel As DateTime = System.DateTime.Now
         A = annodel.Year
@@ -52,27 +48,25 @@ Partial Public Class Form1
         ' With "SI" only rows of exactly that year with stock above zero are listed. With "NO"
         ' rows with a NULL year also match and stock is not checked. Any other value leaves
         ' sqlString unset.
-        If utf = "SI" Then
+        If disponibili = "SI" Then
             ' Label31 = "0" means an unfiltered list. Any other value needs Label29 to read
             ' exactly "GrpMerc:" or "Testo:", or no query is built.
             If Label31.Text = "0" Then ' inserita precedentemente ricerca
                 sqlString = "SELECT *  FROM " + table + " WHERE PRG_LISTINI=1  AND NGB_ANNO = " + CStr(annoin) + " AND NMP_INV+NMP_CAR-NMP_SCAR>0 ORDER BY CKY_MERC,CDS_ART"
-                visvis = sqlString
                 ' scrivi ricerca senza cliente
             End If
         End If
-        If utf = "SI" Then
+        If disponibili = "SI" Then
             If Label29.Text = "GrpMerc:" Then
                 If Label31.Text <> "0" Then ' inserita precedentemente ricerca
                     sqlString = "SELECT *  FROM " + table + " WHERE PRG_LISTINI=1 AND NGB_ANNO = " + CStr(annoin) + " AND CKY_MERC LIKE ? AND NMP_INV+NMP_CAR-NMP_SCAR>0  ORDER BY CKY_MERC,CDS_ART "
                     ' Group search is a prefix match on the group code.
                     parametri.Add(Label31.Text + "%")
-                    visvis = sqlString
                     ' scrivi ricerca senza cliente
                 End If
             End If
         End If
-        If utf = "SI" Then
+        If disponibili = "SI" Then
             If Label29.Text = "Testo:" Then
                 If Label31.Text <> "0" Then ' inserita precedentemente ricerca
                     sqlString = "SELECT *  FROM " + table + " WHERE NGB_ANNO = " + CStr(annoin) + " AND PRG_LISTINI=1 AND (CDS_ART LIKE ? OR CDS_AGGIUN_ART LIKE ? OR CKY_ART LIKE ? OR CSG_ART_ALT LIKE ?) AND NMP_INV+NMP_CAR-NMP_SCAR>0  ORDER BY CKY_MERC,CDS_ART "
@@ -80,31 +74,28 @@ Partial Public Class Form1
                     parametri.Add("%" + Label31.Text + "%")
                     parametri.Add("%" + Label31.Text + "%")
                     parametri.Add("%" + Label31.Text + "%")
-                    visvis = sqlString
                     ' scrivi ricerca senza cliente
                 End If
             End If
         End If
 
-        If utf = "NO" Then
+        If disponibili = "NO" Then
             If Label31.Text = "0" Then
                 sqlString = "SELECT *  FROM " + table + " WHERE PRG_LISTINI=1  AND (NGB_ANNO = " + CStr(annoin) + " OR NGB_ANNO IS NULL) ORDER BY CKY_MERC,CDS_ART"
-                visvis = sqlString
                 ' scrivi ricerca senza cliente
             End If
         End If
 
-        If utf = "NO" Then
+        If disponibili = "NO" Then
             If Label29.Text = "GrpMerc:" Then
                 If Label31.Text <> "0" Then ' inserita precedentemente ricerca
                     sqlString = "SELECT *  FROM " + table + " WHERE PRG_LISTINI=1 AND (NGB_ANNO = " + CStr(annoin) + " OR NGB_ANNO IS NULL)  AND CKY_MERC LIKE ? ORDER BY CKY_MERC,CDS_ART "
                     parametri.Add(Label31.Text + "%")
-                    visvis = sqlString
                     ' scrivi ricerca senza cliente
                 End If
             End If
         End If
-        If utf = "NO" Then
+        If disponibili = "NO" Then
             If Label29.Text = "Testo:" Then
                 If Label31.Text <> "0" Then ' inserita precedentemente ricerca
                     sqlString = "SELECT *  FROM " + table + " WHERE (NGB_ANNO = " + CStr(annoin) + " OR NGB_ANNO IS NULL)  AND PRG_LISTINI=1 AND (CDS_ART LIKE ? OR CDS_AGGIUN_ART LIKE ? OR CKY_ART LIKE ? OR CSG_ART_ALT LIKE ?) ORDER BY CKY_MERC,CDS_ART "
@@ -112,15 +103,14 @@ Partial Public Class Form1
                     parametri.Add("%" + Label31.Text + "%")
                     parametri.Add("%" + Label31.Text + "%")
                     parametri.Add("%" + Label31.Text + "%")
-                    visvis = sqlString
 
                     ' scrivi ricerca senza cliente
                 End If
             End If
         End If
         ' Shows the query with its ? placeholders. The parameter values are not included.
-        Label56.Text = visvis
-        TextBox7.Text = visvis
+        Label56.Text = sqlString
+        TextBox7.Text = sqlString
         MySqlConn.Open()
         Dim Command1 As OdbcCommand
 
@@ -140,18 +130,15 @@ Partial Public Class Form1
         Dim DESCRIZIONE2
         Dim CODICE
         Dim UM
-        Dim ALIQUOTA_IVA
-        Dim PREZZO1
+        Dim CONFEZIONE
+        Dim GRUPPO
         Dim MOLTIPLO
-        Dim premimin
-        Dim PODATO
-        Dim GIAC
-        Dim bz
-        Dim grad
+        Dim DESCRIZIONE_GRUPPO
+        Dim PREZZO_LISTINO
+        Dim ALIQUOTA_IVA
+        Dim COSTO_ULTIMO
+        Dim COSTO_STANDARD
 
-        Dim PREZZIO1
-        Dim PREZZIO6
-        Dim PREZZIO8
         Do While MyReader1.Read()
 
             ' Columns are read by position from SELECT *, so this depends on the column order of
@@ -162,20 +149,16 @@ Partial Public Class Form1
             DESCRIZIONE2 = MyReader1.GetString(2)
             CODICE = MyReader1.GetString(3)
             UM = MyReader1.GetString(4)
-            ALIQUOTA_IVA = MyReader1.GetString(5)
-            PREZZO1 = MyReader1.GetString(6)
+            CONFEZIONE = MyReader1.GetString(5)
+            GRUPPO = MyReader1.GetString(6)
             MOLTIPLO = MyReader1.GetString(7)
-            premimin = MyReader1.GetString(8)
-            GIAC = MyReader1.GetString(9)
-            PODATO = MyReader1.GetString(11)
-            bz = MyReader1.GetString(12)
-            grad = MyReader1.GetString(13)
+            DESCRIZIONE_GRUPPO = MyReader1.GetString(8)
+            ALIQUOTA_IVA = MyReader1.GetString(9)
+            PREZZO_LISTINO = MyReader1.GetString(11)
+            COSTO_ULTIMO = MyReader1.GetString(12)
+            COSTO_STANDARD = MyReader1.GetString(13)
 
-            PREZZIO1 = 0
-            PREZZIO6 = 0
-            PREZZIO8 = 0
-
-            DataGridView1.Rows.Add(RIFERIMENTO, DESCRIZIONE1 & DESCRIZIONE2, CODICE, UM, PREZZO1 & " - " & premimin, GIAC, ALIQUOTA_IVA, PODATO, bz, grad)
+            DataGridView1.Rows.Add(RIFERIMENTO, DESCRIZIONE1 & DESCRIZIONE2, CODICE, UM, GRUPPO & " - " & DESCRIZIONE_GRUPPO, ALIQUOTA_IVA, CONFEZIONE, PREZZO_LISTINO, COSTO_ULTIMO, COSTO_STANDARD)
         Loop
 
 
@@ -191,14 +174,14 @@ Partial Public Class Form1
         Label3.Text = RIFERIMENTO
         Label2.Text = DESCRIZIONE1 + DESCRIZIONE2
         Label9.Text = CODICE
-        Label7.Text = PODATO
-        TextBox6.Text = PODATO
-        Label1.Text = premimin
-        Label13.Text = PREZZO1 & " - " & premimin
-        Label20.Text = ALIQUOTA_IVA
-        Label48.Text = GIAC
-        Label59.Text = "C.Ult.:" + bz
-        Label58.Text = "C.Std:" + grad
+        Label7.Text = PREZZO_LISTINO
+        TextBox6.Text = PREZZO_LISTINO
+        Label1.Text = DESCRIZIONE_GRUPPO
+        Label13.Text = GRUPPO & " - " & DESCRIZIONE_GRUPPO
+        Label20.Text = CONFEZIONE
+        Label48.Text = ALIQUOTA_IVA
+        Label59.Text = "C.Ult.:" + COSTO_ULTIMO
+        Label58.Text = "C.Std:" + COSTO_STANDARD
         ' Cleared first so that a missing picture file does not leave the previous article's
         ' picture on screen.
         PictureBox1.BackgroundImage = Nothing
@@ -280,9 +263,6 @@ Partial Public Class Form1
         Panel2.Visible = True
 
         With Panel2
-            Dim nome As String
-            Dim Btn As Button
-            Dim testo
             Panel2.Size = New Size(800, 650) ' larghezza e altezza
             Panel2.Location = New Point(180, 80) ' X,Y
             Dim tabella As String
@@ -296,18 +276,17 @@ Partial Public Class Form1
 
                     Dim server2 As String = Configurazione.CONFIG("10")
                     Dim DatabaseX2 As String = Configurazione.CONFIG("11")
-                    Dim User2 As String = Configurazione.CONFIG("12")
-                    Dim agenda2 As String = Configurazione.CONFIG("13")
+                    Dim utente2 As String = Configurazione.CONFIG("13")
                     Dim pass2 As String = Configurazione.CONFIG("14")
                     Dim MySqlConn2 As System.Data.Odbc.OdbcConnection
 
                     MySqlConn2 = New System.Data.Odbc.OdbcConnection
-                    MySqlConn2.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" + server2 + ";Database=" + DatabaseX2 + ";User=" + agenda2 + ";Password=" + pass2 + ";Option=3;"
+                    MySqlConn2.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" + server2 + ";Database=" + DatabaseX2 + ";User=" + utente2 + ";Password=" + pass2 + ";Option=3;"
 
 
                     Dim Query1 As String
 
-                    Dim col1, col2, col3, col4, topX, dimlX, col5 As String
+                    Dim col1, col2, col4, topX, dimlX As String
 
 
                     ' "-" means top level, which lists groups with an empty parent. The parameter
@@ -330,8 +309,6 @@ Partial Public Class Form1
                     myReader2 = Command2.ExecuteReader()
                     Dim x As Integer = 0
                     Dim y As Integer = 0
-                    Dim z As Integer = 0
-                    Dim testo1 As String = ""
 
                     Do While myReader2.Read()
 
@@ -355,7 +332,6 @@ Partial Public Class Form1
                             bottoneprodotto.Font = New Font("Microsoft Sans Serif", 8)
                             bottoneprodotto.Name = col4
                             ' -- nome assegnato
-                            testo1 = col1
 
                             ' A group with an empty parent opens its subgroups when clicked. A
                             ' group with a parent runs the article search.
@@ -582,17 +558,15 @@ Partial Public Class Form1
                     ' Single quotes are doubled, so the cart cell holds the escaped description.
                     Descr1 = Replace(Descr1, "'", "''")
 
-                    ' Label48 holds the stock value, Label7 the value of column 11 and Label20 the
-                    ' value of column 5, all set in Button1_Click.
-                    Dim CKY_ART As String = Label48.Text
-                    Dim udm As String = Label7.Text
-                    Dim prezzo As String = Label20.Text
+                    ' Label48 holds the VAT percent, Label7 the list price and Label20 the package,
+                    ' all set in Button1_Click.
+                    Dim aliquota As String = Label48.Text
+                    Dim prezzo As String = Label7.Text
+                    Dim confezione As String = Label20.Text
                     Dim pz As Integer = Val(TextBox1.Text)
                     Dim scart As String = TextBox2.Text
 
                     Dim i As Integer
-
-                    Dim n As String
 
                     Dim articoli As Integer
                     Dim pos As Integer
@@ -619,10 +593,9 @@ Partial Public Class Form1
                         ' A new line is added only for a positive quantity. Val turns non-numeric
                         ' text into 0, so such input adds nothing.
                         If pz > 0 Then
-                            DataGridView2.Rows.Add(nome, idProd, Descr1, prezzo, pz, udm, scart, CKY_ART)
+                            DataGridView2.Rows.Add(nome, idProd, Descr1, confezione, pz, prezzo, scart, aliquota)
                         End If
                     End If
-                    n = ""
                 Catch
 
                 End Try
