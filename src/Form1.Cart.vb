@@ -1,5 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label36 As System.Windows.Forms.Label
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
@@ -17,7 +16,6 @@ Partial Public Class Form1
     Friend WithEvents Label59 As System.Windows.Forms.Label
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        Dim ua As Point
         If Panel3.Visible = False Then
             Panel3.Visible = True
             Panel3.Location = New Point(100, 10)
@@ -73,11 +71,11 @@ Partial Public Class Form1
 
                 Label9.Text = DataGridView1.Rows(rowindex).Cells(2).Value
 
-                Dim giacenza As Object
-                giacenza = DataGridView1.Rows(rowindex).Cells(7).Value
+                Dim prezzo_listino As Object
+                prezzo_listino = DataGridView1.Rows(rowindex).Cells(7).Value
 
-                Label7.Text = giacenza
-                TextBox6.Text = giacenza
+                Label7.Text = prezzo_listino
+                TextBox6.Text = prezzo_listino
 
                 Label1.Text = DataGridView1.Rows(rowindex).Cells(4).Value
                 Label13.Text = DataGridView1.Rows(rowindex).Cells(4).Value
@@ -167,11 +165,11 @@ Partial Public Class Form1
                 Label2.Text = DataGridView1.Rows(rowindex).Cells(1).Value
 
                 Label9.Text = DataGridView1.Rows(rowindex).Cells(2).Value
-                Dim giacenza As Object
-                giacenza = DataGridView1.Rows(rowindex).Cells(7).Value
+                Dim prezzo_listino As Object
+                prezzo_listino = DataGridView1.Rows(rowindex).Cells(7).Value
 
-                Label7.Text = giacenza
-                TextBox6.Text = giacenza
+                Label7.Text = prezzo_listino
+                TextBox6.Text = prezzo_listino
 
                 Label1.Text = DataGridView1.Rows(rowindex).Cells(4).Value
                 Label13.Text = DataGridView1.Rows(rowindex).Cells(4).Value
@@ -182,8 +180,6 @@ Partial Public Class Form1
                 Label26.Text = (DataGridView1.Rows(rowindex).Cells(10).Value)
 
                 prodotto = DataGridView1.Rows(rowindex).Cells(2).Value
-
-                Dim ua As Color
 
 
                 PictureBox1.BackgroundImage = Nothing
@@ -221,7 +217,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Recomputes net, VAT and gross from column 4 (price), 5 (quantity), 6 (discount chain) and 7
+    ''' Recomputes net, VAT and gross from column 4 (quantity), 5 (price), 6 (discount chain) and 7
     ''' (VAT percent) of the cart. Any error leaves the labels as they were.
     ''' </summary>
     Sub TOTALI_CARRELLO()
@@ -232,8 +228,8 @@ Partial Public Class Form1
             Dim acc As Decimal
             Dim punti As Decimal
 
-            Dim prezzo As Decimal
             Dim qta As Decimal
+            Dim prezzo As Decimal
 
             Dim tot As Decimal
 
@@ -252,11 +248,11 @@ Partial Public Class Form1
             ' row when the grid allows adding rows.
             For i = 0 To rowcount - 1
 
-                prezzo = DataGridView2.Rows(i).Cells(4).Value
-                ' Rounds the price to three decimals through a string and back, under the current
+                qta = DataGridView2.Rows(i).Cells(4).Value
+                ' Rounds the quantity to three decimals through a string and back, under the current
                 ' culture.
-                prezzo = prezzo.ToString("0.000")
-                qta = Val(Replace(DataGridView2.Rows(i).Cells(5).Value, ",", "."))
+                qta = qta.ToString("0.000")
+                prezzo = Val(Replace(DataGridView2.Rows(i).Cells(5).Value, ",", "."))
                 sconti = DataGridView2.Rows(i).Cells(6).Value
                 ivariga = DataGridView2.Rows(i).Cells(7).Value
 
@@ -290,9 +286,7 @@ Partial Public Class Form1
                 Next
 
 
-                totriga = prezzo * qta
-
-                totriga.ToString(0.0)
+                totriga = qta * prezzo
 
                 ' Applico gli sconti in cascata separati dai simboli +
 
@@ -380,7 +374,6 @@ Partial Public Class Form1
         Try
             Dim y As String
             y = ts_PosCarrello.Text
-            y = y
             ' The index comes from the status label set in RowEnter and is converted from text. An
             ' empty label or the entry row makes RemoveAt throw, and the message appears. RemoveAt
             ' does not raise UserDeletedRow, so the totals are recomputed explicitly.
@@ -481,15 +474,14 @@ Partial Public Class Form1
         Label7.Text = "0,00"
         Label8.Text = "€ 0,00"
 
-        Dim nomecli As String
         Dim qtacli As String
         Dim codcli As String = Nothing
         Dim prodotto As String
         Dim confliv As String
         Dim confideriv As String
         Dim prezzo As String
-        Dim sconto As String = Nothing
-        Dim magazzino As String
+        Dim iva As String = Nothing
+        Dim sconto As String
         Dim codaltbase As String
 
 
@@ -506,19 +498,17 @@ Partial Public Class Form1
             Dim MySQL_DB As String
             Dim MySQL_PASS As String
             Dim MySQL_USER As String
-            Dim MySQL_TEC As String
 
             MySQL_HOST = Configurazione.CONFIG("10")
             MySQL_DB = Configurazione.CONFIG("11")
-            MySQL_USER = Configurazione.CONFIG("12")
-            MySQL_TEC = Configurazione.CONFIG("13")
+            MySQL_USER = Configurazione.CONFIG("13")
             MySQL_PASS = Configurazione.CONFIG("14")
 
             Dim connection As System.Data.Odbc.OdbcConnection
             connection = New System.Data.Odbc.OdbcConnection()
             ' The login name comes from key 13 of Configurazione.CONFIG and the password from key
             ' 14.
-            connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_TEC & ";Password=" & MySQL_PASS & ";Option=3;"
+            connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_USER & ";Password=" & MySQL_PASS & ";Option=3;"
 
             ' Only rows whose cliente matches Label34 are loaded.
             codaltbase = Label34.Text ' prendo il tipo cliente dalla textbox corrente in attesa di migliore Gestione
@@ -538,14 +528,14 @@ Partial Public Class Form1
                 qtacli = reader.GetString(5)
                 prezzo = reader.GetString(6)
 
-                ' If column 7 or 8 cannot be read, the error is ignored. magazzino and sconto then
+                ' If column 7 or 8 cannot be read, the error is ignored. sconto and iva then
                 ' keep the previous row's values, since they are declared outside the loop.
                 Try
-                    magazzino = reader.GetString(7)
-                    sconto = reader.GetString(8)
+                    sconto = reader.GetString(7)
+                    iva = reader.GetString(8)
                 Catch
                 End Try
-                DataGridView2.Rows.Add(codcli, prodotto, confliv, confideriv, qtacli, prezzo, magazzino, sconto)
+                DataGridView2.Rows.Add(codcli, prodotto, confliv, confideriv, qtacli, prezzo, sconto, iva)
             Loop
 
             connection.Close()
@@ -621,9 +611,8 @@ Partial Public Class Form1
             Dim MySQL_HOST As String
             Dim MySQL_DB As String
             Dim MySQL_PASS As String
-            Dim MySQL_USER As String
             Dim tabelladaleggere As String
-            Dim MySQL_TEC As String
+            Dim MySQL_USER As String
 
 
             Dim sr As System.IO.StreamReader = Nothing
@@ -635,8 +624,7 @@ Partial Public Class Form1
 
             MySQL_HOST = Configurazione.CONFIG("10")
             MySQL_DB = Configurazione.CONFIG("11")
-            MySQL_USER = Configurazione.CONFIG("12")
-            MySQL_TEC = Configurazione.CONFIG("13")
+            MySQL_USER = Configurazione.CONFIG("13")
             MySQL_PASS = Configurazione.CONFIG("14")
 
             datalogo = DataGridView2.Rows(0).Cells(0).Value + Date.Now
@@ -646,7 +634,7 @@ Partial Public Class Form1
             imp = "NO"
 
 
-            connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_TEC & ";Password=" & MySQL_PASS & ";Option=3;"
+            connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_USER & ";Password=" & MySQL_PASS & ";Option=3;"
 
 
             ' The cart shown is Label34's, as Button10 loads it, also when every line was deleted.

@@ -1,7 +1,6 @@
 Imports System.Data.Odbc
 Imports System.IO
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label45 As System.Windows.Forms.Label
     Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox

@@ -1,7 +1,6 @@
 Imports System.Data.Odbc
 
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 

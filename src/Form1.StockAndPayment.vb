@@ -1,7 +1,6 @@
 Imports System.Data.Odbc
 Imports System.Math
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents TextBox7 As System.Windows.Forms.TextBox

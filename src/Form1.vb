@@ -1,7 +1,4 @@
-Imports System.Data.OleDb
-
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label48 As System.Windows.Forms.Label
     Friend WithEvents Label51 As System.Windows.Forms.Label
@@ -62,14 +59,14 @@ Partial Public Class Form1
         Dim prz As Decimal = 0
         Dim qty As Decimal
         Dim txt As String
-        Dim desc As String
+        Dim aliquota As String
         Dim lenTxt As Integer
         Dim cont As Integer
         qty = Val(TextBox1.Text)
         qty = qty.ToString("0.000")
         prezzo = Val(Replace(Label7.Text, ",", "."))
         txt = TextBox2.Text
-        desc = Val(Label48.Text)
+        aliquota = Val(Label48.Text)
         lenTxt = Len(txt)
         ' Val reads only "." as a decimal separator, so "10,5" must become "10.5" to count as
         ' 10.5 rather than 10. The length stays the same, so lenTxt still matches.
@@ -117,9 +114,9 @@ Partial Public Class Form1
         prz = prz + scorpo.ToString("0.00")
         'prezzo
         Dim prezzoTot As Decimal
-        ' The surcharge uses the unrounded discounted price, not prz. With 85.5 and 22: 85.5 +
+        ' The VAT uses the unrounded discounted price, not prz. With 85.5 and 22: 85.5 +
         ' 18.81 = 104.31.
-        prezzoTot = scorpo + scorpo * desc / 100
+        prezzoTot = scorpo + scorpo * aliquota / 100
         prezzoTot = prezzoTot.ToString("0.00")
 
         Label8.Text = "€ " & prz
