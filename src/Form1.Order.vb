@@ -47,7 +47,6 @@ Partial Public Class Form1
             Dim cliente As String
             Dim data As String
             Dim totale As String
-            Dim aliquota As String
             Dim Export As String
             Dim note As String
             Dim pagamento As String
@@ -61,9 +60,8 @@ Partial Public Class Form1
             Dim quantita As String
             Dim prezzo As String
             Dim sct As String
-            Dim siva As String
-            Dim azienda As String
-            Dim desc As String
+            Dim descrizione As String
+            Dim confezione As String
             Dim var As String
 
 
@@ -72,14 +70,12 @@ Partial Public Class Form1
             tabella = "oc_testata"
             Dim database As String
             Dim server As String
-            Dim porta As String
             Dim user As String
             Dim psw As String
 
 
             server = Configurazione.CONFIG("10")
             database = Configurazione.CONFIG("11")
-            porta = Configurazione.CONFIG("12")
             user = Configurazione.CONFIG("13")
             psw = Configurazione.CONFIG("14")
 
@@ -90,11 +86,11 @@ Partial Public Class Form1
             ' together.
             rifdoc = DataGridView2.Rows(0).Cells(0).Value + Date.Now
             data = Date.Now
-            pagamento = Label46.Text
+            totale = Label46.Text
             Export = "NO"
 
             cliente = Label34.Text
-            aliquota = Label70.Text
+            pagamento = Label70.Text
             note = TextBox8.Text
             str_SQL = "insert INTO " & tabella & " " & "(rifdoc,cliente,data,totale,export,note,pagamento) VALUES (?,?,?,?,?,?,?)"
             ' The header and every line are written in one transaction. If one fails, the catch
@@ -107,10 +103,10 @@ Partial Public Class Form1
             cmd.Parameters.AddWithValue("rifdoc", If(rifdoc, ""))
             cmd.Parameters.AddWithValue("cliente", cliente)
             cmd.Parameters.AddWithValue("data", data)
-            cmd.Parameters.AddWithValue("totale", pagamento)
+            cmd.Parameters.AddWithValue("totale", totale)
             cmd.Parameters.AddWithValue("export", Export)
             cmd.Parameters.AddWithValue("note", note)
-            cmd.Parameters.AddWithValue("pagamento", aliquota)
+            cmd.Parameters.AddWithValue("pagamento", pagamento)
             Dim riga2 As Integer = cmd.ExecuteNonQuery()
 
             '================QUI INIZIA IL PEZZO CHE CI PERMETTE DI MEMORIZZARE LE RIGHE==========================
@@ -133,13 +129,12 @@ Partial Public Class Form1
                 ' cliente is overwritten on each pass. After the loop it holds the last saved
                 ' row's first cell, and that value selects which stored cart is deleted below.
                 cliente = DataGridView2.Rows(n_riga).Cells(0).Value
-                desc = DataGridView2.Rows(n_riga).Cells(1).Value
-                prodotto = DataGridView2.Rows(n_riga).Cells(2).Value
-                magazzino = DataGridView2.Rows(n_riga).Cells(3).Value
+                prodotto = DataGridView2.Rows(n_riga).Cells(1).Value
+                descrizione = DataGridView2.Rows(n_riga).Cells(2).Value
+                confezione = DataGridView2.Rows(n_riga).Cells(3).Value
                 quantita = DataGridView2.Rows(n_riga).Cells(4).Value
                 prezzo = DataGridView2.Rows(n_riga).Cells(5).Value
                 sct = DataGridView2.Rows(n_riga).Cells(6).Value
-                siva = DataGridView2.Rows(n_riga).Cells(7).Value
 
                 str_SQL = "insert INTO " & tabella & " " & "(rifdoc,cliente,prodotto,confezione,quantita,prezzo,SCONTO, descrizione,magazzino) VALUES (?,?,?,?,?,?,?,?,?)"
 
@@ -149,13 +144,13 @@ Partial Public Class Form1
                 ' parameter names say.
                 cmd.Parameters.AddWithValue("rifdoc", If(rifdoc, ""))
                 cmd.Parameters.AddWithValue("cliente", If(cliente, ""))
-                cmd.Parameters.AddWithValue("prodotto", If(desc, ""))
-                cmd.Parameters.AddWithValue("confezione", If(magazzino, ""))
+                cmd.Parameters.AddWithValue("prodotto", If(prodotto, ""))
+                cmd.Parameters.AddWithValue("confezione", If(confezione, ""))
                 cmd.Parameters.AddWithValue("quantita", If(quantita, ""))
                 cmd.Parameters.AddWithValue("prezzo", If(prezzo, ""))
                 cmd.Parameters.AddWithValue("SCONTO", If(sct, ""))
-                cmd.Parameters.AddWithValue("descrizione", If(prodotto, ""))
-                cmd.Parameters.AddWithValue("magazzino", If(azienda, ""))
+                cmd.Parameters.AddWithValue("descrizione", If(descrizione, ""))
+                cmd.Parameters.AddWithValue("magazzino", If(magazzino, ""))
                 riga2 = cmd.ExecuteNonQuery()
             Next
             transazione.Commit()
@@ -254,52 +249,44 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Loads the quantity and lot of a matching cart row into the entry boxes. It adds nothing to
+    ''' Loads the quantity and discount of a matching cart row into the entry boxes. It adds nothing to
     ''' the cart.
     ''' </summary>
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         ' se esiste stesso prodotto e provenienza se no zero
 
+        Dim cliente As String
         Dim articolo As String
-        Dim provenienza As String
-        Dim nome_art As String
-        Dim prezzo As String
-        Dim sconto2 As String
-        Dim iva As String
         Dim riga_r As Integer
         Dim quanti As Double
-        Dim quantiSTR As String
+        Dim sconto As String
 
-        articolo = Label34.Text 'CLIENTE
-        provenienza = Label3.Text  'CODICE
-        nome_art = Label2.Text 'NOME
-        prezzo = Label7.Text  'PREZZO
-        iva = Label20.Text
+        cliente = Label34.Text 'CLIENTE
+        articolo = Label3.Text  'CODICE
         quanti = Val(TextBox1.Text)
-        quantiSTR = TextBox2.Text  'lotto
-        sconto2 = Label48.Text ' SCONTO
+        sconto = TextBox2.Text
         riga_r = DataGridView2.Rows.Count
 
-        Dim [elseif] As Boolean = False
+        Dim trovato As Boolean = False
 
         For n_riga = 0 To riga_r - 1
 
             ' Matches product code in column 1 and customer in column 0. If several rows match,
             ' the last one's values win.
-            If DataGridView2.Rows(n_riga).Cells(1).Value = provenienza And DataGridView2.Rows(n_riga).Cells(0).Value = articolo Then
-                [elseif] = True
+            If DataGridView2.Rows(n_riga).Cells(1).Value = articolo And DataGridView2.Rows(n_riga).Cells(0).Value = cliente Then
+                trovato = True
 
                 quanti = DataGridView2.Rows(n_riga).Cells(4).Value
-                quantiSTR = DataGridView2.Rows(n_riga).Cells(6).Value
+                sconto = DataGridView2.Rows(n_riga).Cells(6).Value
 
             End If
         Next
 
         ' With no match, the entry boxes keep what the user typed.
-        If [elseif] = True Then
+        If trovato = True Then
 
             TextBox1.Text = quanti
-            TextBox2.Text = quantiSTR
+            TextBox2.Text = sconto
 
         Else
 
@@ -341,21 +328,20 @@ Partial Public Class Form1
             Dim rDR As OdbcDataReader
             Dim counter As Integer
             Dim annoolddays As Double
-            Dim tree As String
 
-            Dim pack As Object
-            Dim Smerce As Object
-            Dim Sdes_art As Object
-            Dim Spre_bgw As Object
-            Dim Scon_acquisto As Object
-            Dim CKY_LOTTO As Object
-            Dim GRP_MERC As Object
-            Dim PRZ_ACQUISTO As Object
-            Dim NGB_ANNO As Object
-            Dim N_OUT As Object
-            Dim N_IN As Object
-            Dim N_QTA As Object
-            Dim DataA As Object
+            Dim RIFERIMENTO As Object
+            Dim DESCRIZIONE1 As Object
+            Dim DESCRIZIONE2 As Object
+            Dim CODICE As Object
+            Dim UM As Object
+            Dim CONFEZIONE As Object
+            Dim GRUPPO As Object
+            Dim MOLTIPLO As Object
+            Dim DESCRIZIONE_GRUPPO As Object
+            Dim ALIQUOTA_IVA As Object
+            Dim PREZZO_LISTINO As Object
+            Dim COSTO_ULTIMO As Object
+            Dim COSTO_STANDARD As Object
             Dim quanti As Object
             Dim TOTPARZIALE As Object
             Dim Cprecedente As Object
@@ -363,7 +349,6 @@ Partial Public Class Form1
 
             server = Configurazione.CONFIG("10")
             database = Configurazione.CONFIG("11")
-            tree = Configurazione.CONFIG("12")
             user = Configurazione.CONFIG("13")
             psw = Configurazione.CONFIG("14")
 
@@ -415,19 +400,19 @@ Partial Public Class Form1
 
                 While rDR.Read()
 
-                    pack = rDR.GetString(0)
-                    Smerce = rDR.GetString(1)
-                    Sdes_art = rDR.GetString(2)
-                    CKY_LOTTO = rDR.GetString(3)
-                    PRZ_ACQUISTO = rDR.GetString(4)
-                    Spre_bgw = rDR.GetString(5)
-                    Scon_acquisto = rDR.GetString(6)
-                    GRP_MERC = rDR.GetString(7)
-                    NGB_ANNO = rDR.GetString(8)
-                    N_OUT = rDR.GetString(9)
-                    N_IN = rDR.GetString(11)
-                    N_QTA = rDR.GetString(12)
-                    DataA = rDR.GetString(13)
+                    RIFERIMENTO = rDR.GetString(0)
+                    DESCRIZIONE1 = rDR.GetString(1)
+                    DESCRIZIONE2 = rDR.GetString(2)
+                    CODICE = rDR.GetString(3)
+                    UM = rDR.GetString(4)
+                    CONFEZIONE = rDR.GetString(5)
+                    GRUPPO = rDR.GetString(6)
+                    MOLTIPLO = rDR.GetString(7)
+                    DESCRIZIONE_GRUPPO = rDR.GetString(8)
+                    ALIQUOTA_IVA = rDR.GetString(9)
+                    PREZZO_LISTINO = rDR.GetString(11)
+                    COSTO_ULTIMO = rDR.GetString(12)
+                    COSTO_STANDARD = rDR.GetString(13)
 
 
                     quanti = 0
@@ -435,28 +420,28 @@ Partial Public Class Form1
                     Cprecedente = 0
 
 
-                    DataGridView1.Rows.Add(pack, Smerce & Sdes_art, CKY_LOTTO, PRZ_ACQUISTO, Scon_acquisto & " - " & NGB_ANNO, N_OUT, Spre_bgw, N_IN, N_QTA, DataA)
+                    DataGridView1.Rows.Add(RIFERIMENTO, DESCRIZIONE1 & DESCRIZIONE2, CODICE, UM, GRUPPO & " - " & DESCRIZIONE_GRUPPO, ALIQUOTA_IVA, CONFEZIONE, PREZZO_LISTINO, COSTO_ULTIMO, COSTO_STANDARD)
 
 
                 End While
 
                 ' After the loop these labels show the last row read. The selection below normally
                 ' replaces them, because setting CurrentCell raises RowEnter.
-                Label3.Text = pack
-                Label2.Text = Smerce + Sdes_art
-                Label9.Text = CKY_LOTTO
-                Label7.Text = N_IN
-                TextBox6.Text = N_IN
-                Label1.Text = NGB_ANNO
+                Label3.Text = RIFERIMENTO
+                Label2.Text = DESCRIZIONE1 + DESCRIZIONE2
+                Label9.Text = CODICE
+                Label7.Text = PREZZO_LISTINO
+                TextBox6.Text = PREZZO_LISTINO
+                Label1.Text = DESCRIZIONE_GRUPPO
 
-                Label13.Text = Scon_acquisto & " - " & NGB_ANNO
+                Label13.Text = GRUPPO & " - " & DESCRIZIONE_GRUPPO
 
-                Label20.Text = Spre_bgw
-                Label48.Text = N_OUT
+                Label20.Text = CONFEZIONE
+                Label48.Text = ALIQUOTA_IVA
 
 
-                Label59.Text = "C.Ult.:" + N_QTA
-                Label58.Text = "C.Std:" + DataA
+                Label59.Text = "C.Ult.:" + COSTO_ULTIMO
+                Label58.Text = "C.Std:" + COSTO_STANDARD
 
                 ' The picture is cleared first, so a missing or unreadable photo leaves it empty
                 ' instead of showing the previous product. The path is relative to the working
@@ -464,7 +449,7 @@ Partial Public Class Form1
                 PictureBox1.BackgroundImage = Nothing
                 Try
 
-                    PictureBox1.BackgroundImage = Image.FromFile("foto/" & CKY_LOTTO & ".jpg")
+                    PictureBox1.BackgroundImage = Image.FromFile("foto/" & CODICE & ".jpg")
 
                 Catch
 
@@ -514,8 +499,8 @@ Partial Public Class Form1
 
 
         Dim riga As Integer
-        Dim codiceallegato As Object
-        Dim prezallegato As Object
+        Dim prezzo_listino As Object
+        Dim codice As Object
 
         riga = e.RowIndex
         Label4.Text = riga
@@ -525,9 +510,9 @@ Partial Public Class Form1
 
 
             Label9.Text = .Rows(riga).Cells(2).Value
-            codiceallegato = .Rows(riga).Cells(7).Value
-            Label7.Text = codiceallegato
-            TextBox6.Text = codiceallegato
+            prezzo_listino = .Rows(riga).Cells(7).Value
+            Label7.Text = prezzo_listino
+            TextBox6.Text = prezzo_listino
             Label1.Text = .Rows(riga).Cells(4).Value
             Label13.Text = .Rows(riga).Cells(4).Value
 
@@ -535,7 +520,7 @@ Partial Public Class Form1
             Label20.Text = .Rows(riga).Cells(6).Value
             Label48.Text = .Rows(riga).Cells(5).Value
 
-            prezallegato = .Rows(riga).Cells(2).Value
+            codice = .Rows(riga).Cells(2).Value
 
         End With
 
@@ -543,7 +528,7 @@ Partial Public Class Form1
         PictureBox1.BackgroundImage = Nothing
         Try
 
-            PictureBox1.BackgroundImage = Image.FromFile("foto/" & prezallegato & ".jpg")
+            PictureBox1.BackgroundImage = Image.FromFile("foto/" & codice & ".jpg")
 
             ' The background colour changes only when the photo loads.
             PictureBox1.BackColor = Color.FloralWhite
