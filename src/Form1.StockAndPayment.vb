@@ -10,18 +10,16 @@ Partial Public Class Form1
         Dim cliente As String
         Dim cmd As OdbcCommand
         Dim conn As OdbcConnection
-        Dim DBserver, DBlogin, DBpassword, tabart As String
+        Dim tabart As String
         Dim prezzoultimo, scontoultimo, datai As Object
-        Dim triennio, dittanumero, tabord, ngbann, datarichiesta As String
+        Dim articolo As String
         Dim reader As OdbcDataReader
-        Dim valinve2, prezzoultimo2, prezzoultimoz, tabordz As Object
         Dim Server, Port, Databas, Useri, Passwor As String
-        Dim cqa1, cqa2, cqa3, nord1, nord2, nord3, filcliente, query As String
+        Dim query As String
 
         tabart = "oc_corpo"
 
         prezzoultimo = ""
-        prezzoultimo2 = ""
 
         Server = Configurazione.CONFIG("10")
         Databas = Configurazione.CONFIG("11")
@@ -36,7 +34,7 @@ Partial Public Class Form1
 
         'RICERCA PREZZO ULTIMO ACQUISTO
 
-        tabord = Label3.Text
+        articolo = Label3.Text
 
         ' Rows come newest first by ID, so the single Read below gets the customer's most recent
         ' line for this product. The ? placeholders are positional, so the parameters must be
@@ -45,7 +43,7 @@ Partial Public Class Form1
         conn.Open()
         cmd = New OdbcCommand(query, conn)
         cmd.Parameters.AddWithValue("@cliente", cliente)
-        cmd.Parameters.AddWithValue("@prodotto", tabord)
+        cmd.Parameters.AddWithValue("@prodotto", articolo)
         reader = cmd.ExecuteReader()
 
         ' With no matching row or a NULL column, GetString throws and the error is swallowed.
@@ -61,7 +59,7 @@ Partial Public Class Form1
 
         ' This condition and the one at 94 are exact opposites, so exactly one of the two blocks
         ' runs.
-        If (Not tabord = "" And prezzoultimo <> "") Then
+        If (Not articolo = "" And prezzoultimo <> "") Then
             Label33.Text = "Prezzo: " & prezzoultimo & " Sconto: " & scontoultimo & "% "
             ' This takes up to 19 characters of column 1's text, starting at the 10th character.
             GroupBox6.Text = "Ultimo Prezzo del " & Mid(datai, 10, 19)
@@ -70,7 +68,7 @@ Partial Public Class Form1
 
         End If
 
-        If (tabord = "" Or prezzoultimo = "") Then
+        If (articolo = "" Or prezzoultimo = "") Then
             Label33.Text = "-"
             GroupBox6.Text = "Ultimo Prezzo "
         End If
@@ -90,7 +88,6 @@ Partial Public Class Form1
             Label64.Text = 0
 
             prezzoultimo = ""
-            prezzoultimo2 = ""
 
 
             Dim Codaz As String = Configurazione.CONFIG("20")
@@ -104,7 +101,7 @@ Partial Public Class Form1
             ' CONFIG("1") throws here and ends up in the MsgBox.
             Dim iniziotriennio As Double = anno - primoanno + 1
 
-            tabord = Label3.Text
+            articolo = Label3.Text
 
             ' Table names cannot be ODBC parameters, so they are built from the company code. Only
             ' the article is passed as a parameter.
@@ -113,7 +110,7 @@ Partial Public Class Form1
             TextBox7.Text = query
 
             cmd = New OdbcCommand(query, conn)
-            cmd.Parameters.AddWithValue("@articolo", tabord)
+            cmd.Parameters.AddWithValue("@articolo", articolo)
             reader = cmd.ExecuteReader()
             ' If there is no row, every GetString below throws, is caught, and the starting 0
             ' stays.
@@ -177,7 +174,6 @@ Partial Public Class Form1
             Label24.Text = 0
 
             prezzoultimo = ""
-            prezzoultimo2 = ""
 
             Dim coditta As String = Configurazione.CONFIG("20")
             Dim primoanno As String = Configurazione.CONFIG("1")
@@ -188,19 +184,18 @@ Partial Public Class Form1
             Dim anno As Integer = DateTime.Now().Year
             Dim iniziotriennio As Double = anno - primoanno + 1
 
-            tabord = Label3.Text
+            articolo = Label3.Text
 
             query = "SELECT * FROM " & tabord1 & " AS A left JOIN " & tabord2 & " as B on A.CKY_ART = B.cky_art where A.CKY_ART = ? "
 
             TextBox7.Text = query
 
             cmd = New OdbcCommand(query, conn)
-            cmd.Parameters.AddWithValue("@articolo", tabord)
+            cmd.Parameters.AddWithValue("@articolo", articolo)
             reader = cmd.ExecuteReader()
             reader.Read()
 
             Dim impegnato1 As String
-            Dim impegnato2 As String
             Dim esistenza As String
             Dim datai2 As Object
 
@@ -262,20 +257,16 @@ Partial Public Class Form1
 
         'TENDINA TABELLA PAGAMENTO
         Dim tabartp As String
-        Dim tabtiop As String
 
         tabartp = "tpagam_anapag"
 
         Dim cmd As OdbcCommand
         Dim conn As OdbcConnection
-        Dim DBserver, DBlogin, DBpassword, tabart As String
-        Dim art1, art2, art3, art4, art5 As Object
-        Dim reader As OdbcDataReader, codiceiva, descrizioneiva As Object
+        Dim codice, descrizione, sconto As Object
+        Dim reader As OdbcDataReader
         Dim query As String
         Dim Server, Port, Databas, Useri, Passwor As String
 
-        codiceiva = ""
-        descrizioneiva = ""
 
         Server = Configurazione.CONFIG("10")
         Databas = Configurazione.CONFIG("11")
@@ -301,10 +292,10 @@ Partial Public Class Form1
             ' A row that throws ends the loop, but the items already added stay. Each item reads
             ' "col2-col3;col10", and ComboBox1_SelectedIndexChanged splits it on that pattern.
             While reader.Read()
-                art1 = reader.GetString(2)
-                art2 = reader.GetString(3)
-                art4 = reader.GetString(10)
-                ComboBox1.Items.Add(art1 + "-" + art2 + ";" + art4)
+                codice = reader.GetString(2)
+                descrizione = reader.GetString(3)
+                sconto = reader.GetString(10)
+                ComboBox1.Items.Add(codice + "-" + descrizione + ";" + sconto)
             End While
         Catch
         End Try
