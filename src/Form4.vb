@@ -42,14 +42,17 @@ Public Class Form4
             Dim vcliente As String
             Dim data As String
             Dim doc2 As String
-            Dim articolo As String
-            Dim vqta As String
-            Dim colli As String
-            Dim riga As String
+            Dim cliente As String
+            Dim prodotto As String
+            Dim descrizione As String
+            Dim quantita As String
+            Dim prezzo As String
+            Dim sconto As String
             Dim note As String
+            Dim pagamento As String
             Dim descliente As String
             '-------------------------DATI DATABASE--------------
-            Dim server, database, config12, usernsme, pass As String
+            Dim server, database, username, pass As String
 
 
             '------------------------------------------------------
@@ -140,15 +143,14 @@ Public Class Form4
                     'Esportazione Testata
                     server = Configurazione.CONFIG("10")
                     database = Configurazione.CONFIG("11")
-                    config12 = Configurazione.CONFIG("12")
-                    usernsme = Configurazione.CONFIG("13")
+                    username = Configurazione.CONFIG("13")
                     pass = Configurazione.CONFIG("14")
 
                     Label5.Text = "Esportazione Documento in corso "
                     Application.DoEvents()
 
                     Myconftp = New OdbcConnection
-                    Myconftp.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & usernsme & ";Password=" & pass & ";Option=3;"
+                    Myconftp.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & username & ";Password=" & pass & ";Option=3;"
 
                     tableftp = "oc_testata"
                     strASql = "SELECT * FROM " & tableftp & " where rifdoc=?"
@@ -169,22 +171,22 @@ Public Class Form4
                         Label5.Text = doc2
                         Application.DoEvents()
                         doc2 = tablereader.GetString(1)
-                        articolo = tablereader.GetString(2)
-                        vqta = tablereader.GetString(3)
+                        cliente = tablereader.GetString(2)
+                        data = tablereader.GetString(3)
                         ' GetString throws on NULL or on a column that is not there. In that case
-                        ' colli becomes "" and note becomes "0".
+                        ' note becomes "" and pagamento becomes "0".
                         Try
-                            colli = tablereader.GetString(6)
+                            note = tablereader.GetString(6)
                         Catch
-                            colli = ""
+                            note = ""
                         End Try
                         Try
-                            note = tablereader.GetString(7)
+                            pagamento = tablereader.GetString(7)
                         Catch
-                            note = "0"
+                            pagamento = "0"
                         End Try
 
-                        outstr = ("1;" & doc2 & ";" & articolo & ";" & vqta & ";" & colli & ";" & note & ";" & descliente & ";")
+                        outstr = ("1;" & doc2 & ";" & cliente & ";" & data & ";" & note & ";" & pagamento & ";" & descliente & ";")
                         myWriter2.WriteLine(outstr)
                     End While
                     Myconftp.Close()
@@ -205,15 +207,15 @@ Public Class Form4
                         Label5.Text = doc2
                         Application.DoEvents()
                         doc2 = tablereader.GetString(1)
-                        articolo = tablereader.GetString(2)
-                        vqta = tablereader.GetString(3)
-                        note = tablereader.GetString(6)
-                        colli = tablereader.GetString(7)
-                        data = tablereader.GetString(8)
-                        riga = tablereader.GetString(4)
+                        cliente = tablereader.GetString(2)
+                        prodotto = tablereader.GetString(3)
+                        quantita = tablereader.GetString(6)
+                        prezzo = tablereader.GetString(7)
+                        sconto = tablereader.GetString(8)
+                        descrizione = tablereader.GetString(4)
                         ' System.DateTime.Now is formatted with the current culture, so the
                         ' timestamp layout depends on the machine's regional settings.
-                        outstr = ("2;" & doc2 & ";" & articolo & ";" & vqta & ";" & riga & ";" & note & ";" & colli & ";" & data & ";" & System.DateTime.Now & ";" & pathfox & ";" & descliente & ";")
+                        outstr = ("2;" & doc2 & ";" & cliente & ";" & prodotto & ";" & descrizione & ";" & quantita & ";" & prezzo & ";" & sconto & ";" & System.DateTime.Now & ";" & pathfox & ";" & descliente & ";")
                         myWriter2.WriteLine(outstr)
                     End While
                     Myconftp.Close()
@@ -225,7 +227,7 @@ Public Class Form4
                     '-----------------IMPOSTO FLAG EXPORT-------------------------
                     tableftp = "oc_testata"
                     Myconftp = New OdbcConnection
-                    Myconftp.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & usernsme & ";Password=" & pass & ";Option=3;"
+                    Myconftp.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & username & ";Password=" & pass & ";Option=3;"
                     ' Flagged orders drop out of the default view, because Button1_Click loads
                     ' only export='NO' rows while CheckBox1 is checked.
                     strASql = "update " & tableftp & " SET export='SI' where rifdoc=?"
@@ -277,7 +279,7 @@ Public Class Form4
         Dim strasql As String
         Dim MyCmd As OdbcCommand
         Dim MyRead As OdbcDataReader
-        Dim numerord, codice, descrizione, sconto, vconf, vqta, prezzo, mag As String
+        Dim magazzino, cliente, sconto, confezione, quantita, prodotto, descrizione, prezzo As String
 
         DataGridView1.Rows.Clear()
 
@@ -285,20 +287,18 @@ Public Class Form4
                     Dim table As String
                     Dim server As String
                     Dim database As String
-                    Dim config12 As String
-                    Dim usernsme As String
+                    Dim username As String
                     Dim pass As String
 
                     table = "oc_corpo"
                     server = Configurazione.CONFIG("10")
                     database = Configurazione.CONFIG("11")
-                    config12 = Configurazione.CONFIG("12")
-                    usernsme = Configurazione.CONFIG("13")
+                    username = Configurazione.CONFIG("13")
                     pass = Configurazione.CONFIG("14")
 
 
                     MyConst2 = New OdbcConnection
-                    MyConst2.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & usernsme & ";Password=" & pass & ";Option=3;"
+                    MyConst2.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & username & ";Password=" & pass & ";Option=3;"
                     strasql = "SELECT * FROM " & table & " where rifdoc=?"
                     MyConst2.Open()
                     MyCmd = New Odbc.OdbcCommand(strasql, MyConst2)
@@ -307,15 +307,15 @@ Public Class Form4
                     ' Panel1 is shown only when at least one line is read. With no lines, or on
                     ' any error (swallowed below), the line grid is left empty.
                     While MyRead.Read = True
-                        codice = MyRead.GetString(2)
-                        vqta = MyRead.GetString(3)
-                        prezzo = MyRead.GetString(4)
-                        sconto = MyRead.GetString(5)
-                        vconf = MyRead.GetString(6)
-                        mag = MyRead.GetString(7)
-                        descrizione = MyRead.GetString(8)
-                        numerord = MyRead.GetString(9)
-                        DataGridView1.Rows.Add(codice, vqta, prezzo, sconto, vconf, mag, descrizione, numerord)
+                        cliente = MyRead.GetString(2)
+                        prodotto = MyRead.GetString(3)
+                        descrizione = MyRead.GetString(4)
+                        confezione = MyRead.GetString(5)
+                        quantita = MyRead.GetString(6)
+                        prezzo = MyRead.GetString(7)
+                        sconto = MyRead.GetString(8)
+                        magazzino = MyRead.GetString(9)
+                        DataGridView1.Rows.Add(cliente, prodotto, descrizione, confezione, quantita, prezzo, sconto, magazzino)
 
                         Label1.Text = doc
                         Label6.Text = totale
@@ -348,14 +348,14 @@ Public Class Form4
         Dim MyCon As OdbcConnection
         Dim MyCon2 As OdbcConnection
         Dim stsql As String
-        Dim rifdo As String
+        Dim numero As String
         Dim conto As String
-        Dim data As String
+        Dim rifdoc As String
         Dim vcliente As String
-        Dim Table, Server, DataBase, Config12, Usernsme, Pass As String
-        Dim sconto As String
-        Dim nettoriga As String
+        Dim Table, Server, DataBase, Username, Pass As String
+        Dim data As String
         Dim vexport As String
+        Dim totale As String
         Dim mycommand2 As OdbcCommand
         Dim myReader2 As OdbcDataReader
 
@@ -364,13 +364,12 @@ Public Class Form4
             Table = "oc_testata"
             Server = Configurazione.CONFIG("10")
             DataBase = Configurazione.CONFIG("11")
-            Config12 = Configurazione.CONFIG("12")
-            Usernsme = Configurazione.CONFIG("13")
+            Username = Configurazione.CONFIG("13")
             Pass = Configurazione.CONFIG("14")
 
             MyCon2 = New OdbcConnection()
             MyCon = New OdbcConnection
-            MyCon.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & Server & ";Database=" & DataBase & ";User=" & Usernsme & ";Password=" & Pass & ";Option=3;"
+            MyCon.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & Server & ";Database=" & DataBase & ";User=" & Username & ";Password=" & Pass & ";Option=3;"
             ' conto starts as the customer code shown in Label24 and is the '?' value for the
             ' "Cliente:" queries. Inside the loop it is reused for each row's customer code.
             conto = Label24.Text
@@ -413,11 +412,11 @@ Public Class Form4
             End If
             myReader2 = mycommand2.ExecuteReader
             While myReader2.Read
-                rifdo = myReader2.GetString(0)
-                data = myReader2.GetString(1)
+                numero = myReader2.GetString(0)
+                rifdoc = myReader2.GetString(1)
                 conto = myReader2.GetString(2)
                 mycommand2 = New OdbcCommand(stsql, MyCon)
-                MyCon2.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & Server & ";Database=" & DataBase & ";User=" & Usernsme & ";Password=" & Pass & ";Option=3;"
+                MyCon2.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & Server & ";Database=" & DataBase & ";User=" & Username & ";Password=" & Pass & ";Option=3;"
                 ' stsql is overwritten with the client lookup, so after the first header row it no
                 ' longer holds the header query. The open reader myReader2 is not affected.
                 stsql = "SELECT * FROM CLIENTI where CKY_CNT=?"
@@ -437,12 +436,12 @@ Public Class Form4
 
                 MyCon2.Close()
 
-                sconto = myReader2.GetString(3)
-                vexport = myReader2.GetString(4)
-                nettoriga = myReader2.GetString(5)
+                data = myReader2.GetString(3)
+                totale = myReader2.GetString(4)
+                vexport = myReader2.GetString(5)
                 ' Values fill grid columns 0 to 6 in this order. Cell 1, which holds column 1 of
                 ' oc_testata, is what the other handlers use as rifdoc.
-                DataGridView2.Rows.Add(rifdo, data, conto, vcliente, sconto, vexport, nettoriga)
+                DataGridView2.Rows.Add(numero, rifdoc, conto, vcliente, data, totale, vexport)
 
             End While
             MyCon.Close()
