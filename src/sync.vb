@@ -104,17 +104,16 @@ Public Class sync
             Dim dbcmd As System.Data.Odbc.OdbcCommand
 
             Dim TABELLA As String = Configurazione.CONFIG("20")
-            Dim dattabase As String = Configurazione.CONFIG("10")
-            Dim ODBC As String = Configurazione.CONFIG("11")
-            Dim config12 As String = Configurazione.CONFIG("12")
+            Dim server As String = Configurazione.CONFIG("10")
+            Dim database As String = Configurazione.CONFIG("11")
             Dim user As String = Configurazione.CONFIG("13")
             Dim pass = Configurazione.CONFIG("14")
             ' azzero l'oggetto connessione
             dbconn = New System.Data.Odbc.OdbcConnection()
 
             dbconn.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};" & _
-                                    "Server=" & dattabase & ";" & _
-                                    "Database=" & ODBC & ";" & _
+                                    "Server=" & server & ";" & _
+                                    "Database=" & database & ";" & _
                                     "User=" & user & ";" & _
                                     "Password=" & pass & ";" & _
                                     "Option=3;"
