@@ -552,7 +552,7 @@ Public Class Form4
             mydialog = MsgBox("Hai scelto di Eliminare la riga dello storico...Continuare?", MsgBoxStyle.YesNo)
             If (mydialog = MsgBoxResult.Yes) Then
                 Dim a1 As Integer
-                Dim testata1, usernsme1, databasetestata, usertestata, passtestata, table As String
+                Dim database, server, usertestata, passtestata, table As String
                 Dim MyCon As OdbcConnection
                 Dim Myconf As OdbcCommand
                 Dim intestazione As String
@@ -560,17 +560,14 @@ Public Class Form4
 
                 table = "oc_testata"
 
-                ' usernsme1 carries CONFIG("10"), the value Button1_Click uses as Server. testata1
-                ' likewise carries the value used as Database.
-                usernsme1 = Configurazione.CONFIG("10")
-                testata1 = Configurazione.CONFIG("11")
-                databasetestata = Configurazione.CONFIG("12")
+                server = Configurazione.CONFIG("10")
+                database = Configurazione.CONFIG("11")
                 usertestata = Configurazione.CONFIG("13")
                 passtestata = Configurazione.CONFIG("14")
 
 
                 MyCon = New OdbcConnection
-                MyCon.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & usernsme1 & ";Database=" & testata1 & ";User=" & usertestata & ";Password=" & passtestata & ";Option=3;"
+                MyCon.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & usertestata & ";Password=" & passtestata & ";Option=3;"
                 ' Only the oc_testata row is deleted. This statement leaves the oc_corpo lines for
                 ' the same rifdoc in place.
                 intestazione = "DELETE FROM " & table & " where rifdoc = ?"
@@ -618,7 +615,7 @@ Public Class Form4
         Dim myread_conf As OleDbDataReader
         Dim pathdb As String
         Dim strasql_conf As String
-        Dim mypath, user, password, smtp, fromemail, smtpuser, smtppassword, a As String
+        Dim mypath, user, password, smtp, servermagazzino, usernamemagazzino, passwordmagazzino, a As String
 
         Try
 
@@ -644,9 +641,9 @@ Public Class Form4
                 mypath = myread_conf.GetString(3)
                 user = myread_conf.GetString(4)
                 password = myread_conf.GetString(5)
-                fromemail = myread_conf.GetString(6)
-                smtpuser = myread_conf.GetString(7) ' usernamemagazzino
-                smtppassword = myread_conf.GetString(8) 'passwordmagazzino
+                servermagazzino = myread_conf.GetString(6)
+                usernamemagazzino = myread_conf.GetString(7)
+                passwordmagazzino = myread_conf.GetString(8)
             End While
             myconf_conf.Close()
 
@@ -674,11 +671,11 @@ Public Class Form4
 
             vcliente = DataGridView2.Rows(i).Cells(5).Value
 
-            credential = New NetworkCredential(smtpuser, smtppassword)
+            credential = New NetworkCredential(usernamemagazzino, passwordmagazzino)
 
             ' No delete comes before this AppendFile, so every run adds its lines to the end of
             ' ord2.csv.
-            Dim requestFile As System.Net.WebRequest = WebRequest.Create(New Uri("ftp://" & fromemail & "/ord2.csv"))
+            Dim requestFile As System.Net.WebRequest = WebRequest.Create(New Uri("ftp://" & servermagazzino & "/ord2.csv"))
             requestFile.Credentials = credential
             requestFile.Method = WebRequestMethods.Ftp.AppendFile
 
@@ -814,23 +811,19 @@ Public Class Form4
             mydialog = MsgBox("Hai scelto di cambiare lo stato del Documento. Lo stesso verrà impostato come EXPORT=NO e verrà inviato nella prossima esportazione. Vuoi procedere?", MsgBoxStyle.YesNo)
             If (mydialog = MsgBoxResult.Yes) Then
                 Dim a1 As Integer
-                Dim testata1, usernsme1, databasetestata, usertestata, passtestata, table As String
+                Dim database, server, usertestata, passtestata, table As String
                 Dim MyCon As OdbcConnection
                 Dim Myconf As OdbcCommand
                 Dim intestazione As String
 
                 table = "oc_testata"
 
-                ' These names carry the same values as in Button3_Click: CONFIG("10") is the
-                ' server and CONFIG("11") is the database.
-                usernsme1 = Configurazione.CONFIG("10")
-                testata1 = Configurazione.CONFIG("11")
-                databasetestata = Configurazione.CONFIG("12")
+                server = Configurazione.CONFIG("10")
+                database = Configurazione.CONFIG("11")
                 usertestata = Configurazione.CONFIG("13")
                 passtestata = Configurazione.CONFIG("14")
-                table = "oc_testata"
                 MyCon = New OdbcConnection
-                MyCon.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & usernsme1 & ";Database=" & testata1 & ";User=" & usertestata & ";Password=" & passtestata & ";Option=3;"
+                MyCon.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & usertestata & ";Password=" & passtestata & ";Option=3;"
                 ' Setting export='NO' brings the order back under "Solo Non Inviati" and includes
                 ' it in the next Button12_Click send, which rewrites its FTP file.
                 intestazione = "update " & table & " SET export='NO' where rifdoc=?"
