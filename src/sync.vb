@@ -4,8 +4,6 @@ Public Class sync
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
-        Dim sw = New Stopwatch()
-        sw.Start()
         Label3.Visible = True
         Label3.Text = "Attendere Prego......."
 
@@ -616,8 +614,6 @@ Public Class sync
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
-        Dim sw = New Stopwatch()
-        sw.Start()
         Label3.Visible = True
         Label3.Text = "Attendere Prego......."
 
