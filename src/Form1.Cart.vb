@@ -477,8 +477,8 @@ Partial Public Class Form1
         Dim qtacli As String
         Dim codcli As String = Nothing
         Dim prodotto As String
-        Dim confliv As String
-        Dim confideriv As String
+        Dim descrizione As String
+        Dim confezione As String
         Dim prezzo As String
         Dim iva As String = Nothing
         Dim sconto As String
@@ -523,8 +523,8 @@ Partial Public Class Form1
             Do While reader.Read()
                 codcli = reader.GetString(1)
                 prodotto = reader.GetString(2)
-                confliv = reader.GetString(3)
-                confideriv = reader.GetString(4)
+                descrizione = reader.GetString(3)
+                confezione = reader.GetString(4)
                 qtacli = reader.GetString(5)
                 prezzo = reader.GetString(6)
 
@@ -535,7 +535,7 @@ Partial Public Class Form1
                     iva = reader.GetString(8)
                 Catch
                 End Try
-                DataGridView2.Rows.Add(codcli, prodotto, confliv, confideriv, qtacli, prezzo, sconto, iva)
+                DataGridView2.Rows.Add(codcli, prodotto, descrizione, confezione, qtacli, prezzo, sconto, iva)
             Loop
 
             connection.Close()
@@ -584,8 +584,8 @@ Partial Public Class Form1
 
             Dim codcli As String
             Dim prodotto As String
-            Dim confliv As String
-            Dim confideriv As String
+            Dim descrizione As String
+            Dim confezione As String
             Dim qtacli As String
             Dim prezzo As String
             Dim sconto As String
@@ -604,9 +604,6 @@ Partial Public Class Form1
 
             Dim datalogo As String
             Dim codcliente As String
-            Dim oraclie As String
-            Dim Cliente As String
-            Dim imp As String
 
             Dim MySQL_HOST As String
             Dim MySQL_DB As String
@@ -615,9 +612,7 @@ Partial Public Class Form1
             Dim MySQL_USER As String
 
 
-            Dim sr As System.IO.StreamReader = Nothing
 
-            Dim nr1 As String = Nothing
 
             tabelladaleggere = "carrello"
 
@@ -628,10 +623,6 @@ Partial Public Class Form1
             MySQL_PASS = Configurazione.CONFIG("14")
 
             datalogo = DataGridView2.Rows(0).Cells(0).Value + Date.Now
-            codcli = DataGridView2.Rows(0).Cells(0).Value
-            oraclie = (Date.Now)
-            Cliente = Label46.Text
-            imp = "NO"
 
 
             connection.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & MySQL_HOST & ";Database=" & MySQL_DB & ";User=" & MySQL_USER & ";Password=" & MySQL_PASS & ";Option=3;"
@@ -676,8 +667,8 @@ Partial Public Class Form1
 
                     codcli = DataGridView2.Rows(i).Cells(0).Value
                     prodotto = DataGridView2.Rows(i).Cells(1).Value
-                    confliv = DataGridView2.Rows(i).Cells(2).Value
-                    confideriv = DataGridView2.Rows(i).Cells(3).Value
+                    descrizione = DataGridView2.Rows(i).Cells(2).Value
+                    confezione = DataGridView2.Rows(i).Cells(3).Value
                     qtacli = DataGridView2.Rows(i).Cells(4).Value
                     prezzo = DataGridView2.Rows(i).Cells(5).Value
                     sconto = DataGridView2.Rows(i).Cells(6).Value
@@ -693,8 +684,8 @@ Partial Public Class Form1
                     cmd = New System.Data.Odbc.OdbcCommand(query, connection, transazione)
                     cmd.Parameters.AddWithValue("cliente", If(codcli, ""))
                     cmd.Parameters.AddWithValue("prodotto", If(prodotto, ""))
-                    cmd.Parameters.AddWithValue("descrizione", If(confliv, ""))
-                    cmd.Parameters.AddWithValue("confezione", If(confideriv, ""))
+                    cmd.Parameters.AddWithValue("descrizione", If(descrizione, ""))
+                    cmd.Parameters.AddWithValue("confezione", If(confezione, ""))
                     cmd.Parameters.AddWithValue("quantita", If(qtacli, ""))
                     cmd.Parameters.AddWithValue("prezzo", If(prezzo, ""))
                     cmd.Parameters.AddWithValue("sconto", If(sconto, ""))

@@ -1,5 +1,4 @@
 Imports System.Data.Odbc
-Imports System.IO
 Partial Public Class Form1
 
     Friend WithEvents Label45 As System.Windows.Forms.Label
@@ -39,9 +38,6 @@ Partial Public Class Form1
 
             'DICHIARAZIONE VARIABILI TESTATA
 
-            Dim dest As StreamReader = Nothing
-            Dim dest2 As StreamReader
-            Dim Pacco As String = Nothing
             Dim tabella As String
             Dim rifdoc As String
             Dim cliente As String
@@ -55,14 +51,12 @@ Partial Public Class Form1
 
 
             Dim prodotto As String
-            Dim lotto As String
             Dim magazzino As String
             Dim quantita As String
             Dim prezzo As String
             Dim sct As String
             Dim descrizione As String
             Dim confezione As String
-            Dim var As String
 
 
             '=======================CREAZIONE RIFDOC=============================================================
@@ -114,9 +108,6 @@ Partial Public Class Form1
             tabella = "oc_corpo"
             Dim n_riga As Integer
 
-            lotto = "N"
-            var = "N"
-            Dim upd As String = "N"
 
             Dim cons1 As Integer
             cons1 = DataGridView2.Rows.Count - 1
@@ -164,8 +155,6 @@ Partial Public Class Form1
 
 
             '=======================CANCELLAZIONE TESTATA DAL CARRELLO=============================================================
-            dest2 = Nothing
-            Pacco = Nothing
             tabella = "carrello"
 
             conn.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=" & server & ";Database=" & database & ";User=" & user & ";Password=" & psw & ";Option=3;"
