@@ -1,4 +1,4 @@
-''' <summary>The settings screen: jobs 23 to 26 of JOBS.md.</summary>
+''' <summary>The settings screen: open, save, update the archives and the scripts.</summary>
 Public Class ConfigurazioneTests
 
     Private Shared Function Columns() As String

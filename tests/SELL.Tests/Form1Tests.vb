@@ -1,4 +1,4 @@
-''' <summary>The sales screen: jobs 1 to 12 of JOBS.md, then the rules they rest on.</summary>
+''' <summary>The sales screen: search, pricing, cart and confirm, then the rules they rest on.</summary>
 Public Class Form1Tests
 
     ''' <summary>A nine-part discount chain longer than the sconto columns (50 characters).</summary>

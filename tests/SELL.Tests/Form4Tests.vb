@@ -1,4 +1,4 @@
-''' <summary>The order history: jobs 14 to 20 of JOBS.md.</summary>
+''' <summary>The order history: list, lines, delete, re-mark, FTP send and the Access file's e-mail and warehouse send.</summary>
 Public Class Form4Tests
 
     Private Const R1 As String = "C00112/15/2026 10:00:00"

@@ -1,6 +1,6 @@
 Imports System.IO.Compression
 
-''' <summary>The import screen: jobs 21 and 22 of JOBS.md.</summary>
+''' <summary>The import screen: the archives and the photos.</summary>
 Public Class SyncTests
 
     Private Shared Sub PutZip(name As String, ParamArray entries() As String)
